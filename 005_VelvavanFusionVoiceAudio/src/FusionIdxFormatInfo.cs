@@ -14,7 +14,7 @@ namespace Velvavan.FusionVoice.Audio
             {
                 throw new ArgumentOutOfRangeException("Audio format index was out of range");
             }
-            AudioCodec[] fusCodecs = new AudioCodec[] { AudioCodec.GSM610, AudioCodec.GSM610, AudioCodec.ULaw, AudioCodec.ULaw, 
+            AudioCodec[] fusCodecs = new AudioCodec[] { AudioCodec.GSM, AudioCodec.GSM, AudioCodec.G711, AudioCodec.G711, 
                                                         AudioCodec.PCM, AudioCodec.PCM, AudioCodec.PCM };
             // For example, index 5 gives PCM, 11025 Hz, 8 bits, and index 0 gives GSM610, 6000 Hz,
             // 4 bits.
