@@ -72,7 +72,7 @@ namespace Velvavan.Audio
             // GUID so repeated calls on the same file do not collide.
             try
             {
-                var startInfo = new ProcessStartInfo(soxpath, "\"" + sourceFilename + "\" -s -c 1 -r 8000 -b \"" + targetFilename + "\"");
+                var startInfo = new ProcessStartInfo(soxpath, "\"" + sourceFilename + "\" -c 1 -r 8000 -b 8 \"" + targetFilename + "\"");
                 startInfo.WindowStyle = ProcessWindowStyle.Hidden;
                 var convert = Process.Start(startInfo);
                 // Waits for the converter so the output file is complete before it is checked.

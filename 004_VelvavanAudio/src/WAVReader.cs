@@ -63,9 +63,9 @@ namespace Velvavan.Audio
 						this.DataOffset = pos + 8;
 						break;
 				}
-				var next = (long)pos + 8 + size;
-				// Chunk walking stops rather than wrapping when the next position no longer fits
-				// in a uint.
+				var next = (long)pos + 8 + size + (size & 1);
+				// An odd-sized chunk is followed by a pad byte. Chunk walking stops rather than
+				// wrapping when the next position no longer fits in a uint.
 				if (next > uint.MaxValue)
 				{
 					break;

@@ -55,7 +55,7 @@ namespace Velvavan.Audio
 				{
 					var lengthIncrease = (insertOffset + wavInsertReader.DataLength) - wavReader.DataLength;
 					var number = Math.Max(
-						(stream.Length - 1) - (wavReader.DataOffset + wavReader.DataLength),
+						stream.Length - (wavReader.DataOffset + wavReader.DataLength),
 						0);
 					var restOfFileData = new byte[number];
 					// The new data length is the insert end, e.g. data 1000, offset 800, insert
@@ -79,17 +79,18 @@ namespace Velvavan.Audio
 					var bytesRead = BUFFERSIZE;
 					// The tail is shifted back to front, so each chunk is read before a later
 					// write can cover it; copying forward would overwrite unread data.
+					var insertPosition = wavReader.DataOffset + insertOffset;
 					for (var position = targetFileLength - BUFFERSIZE;
-							(position + BUFFERSIZE) > insertOffset;
+							(position + BUFFERSIZE) > insertPosition;
 							position -= BUFFERSIZE)
 					{
-						// The final partial chunk is trimmed so bytes before the insert offset are
+						// The final partial chunk is trimmed so bytes before the insert position are
 						// never moved.
-						if (position < insertOffset)
+						if (position < insertPosition)
 						{
-							bytesRead = (position + BUFFERSIZE) - insertOffset;
-							bytesRead = Math.Min(bytesRead, targetFileLength - insertOffset);
-							position = insertOffset;
+							bytesRead = (position + BUFFERSIZE) - insertPosition;
+							bytesRead = Math.Min(bytesRead, targetFileLength - insertPosition);
+							position = insertPosition;
 						}
 						if (bytesRead == 0)
 						{

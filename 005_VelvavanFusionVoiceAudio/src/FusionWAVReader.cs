@@ -426,6 +426,7 @@ namespace Velvavan.FusionVoice.Audio
 			bw.Write((int)bw.BaseStream.Length);
 			_xmlStart = (uint)bw.BaseStream.Length;
 			bw.Close();
+			_dataLength = (uint)newData.Length;
 
 			// The strings kept from the last Read are written back after the new data.
 			this.WriteXML();

@@ -175,6 +175,7 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     if (chunkid == chunk.Name)
                     {
                         r.BaseStream.Seek(chunksize, SeekOrigin.Current);
+                        if (chunksize % 2 == 1 && r.BaseStream.Position < r.BaseStream.Length && r.ReadByte() != 0) r.BaseStream.Seek(-1, SeekOrigin.Current);
                         // Everything after the old chunk is kept in memory and written back after
                         // the new chunk. Because of this, a replaced chunk keeps its place in the
                         // file.
@@ -244,6 +245,7 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     {
                         chunkRemoved = true;
                         r.BaseStream.Seek(chunksize, SeekOrigin.Current);
+                        if (chunksize % 2 == 1 && r.BaseStream.Position < r.BaseStream.Length && r.ReadByte() != 0) r.BaseStream.Seek(-1, SeekOrigin.Current);
                         overflow = r.ReadBytes((int)(r.BaseStream.Length - r.BaseStream.Position));
                         r.BaseStream.Seek(offset, SeekOrigin.Begin);
                         break;
