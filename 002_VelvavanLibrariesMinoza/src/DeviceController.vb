@@ -630,6 +630,9 @@ Public Class DeviceController
 #End Region
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A disposed controller is not handed out by GetInstance again, and needs no finalizing.
+        If devControllerInstance Is Me Then devControllerInstance = Nothing
+        GC.SuppressFinalize(Me)
         ' Walks backwards so that RemoveAt does not shift entries not yet visited. Each
         ' storage side is uninitialized before its Device is disposed.
         For index As Integer = connectDeviceList.Count - 1 To 0 Step -1

@@ -1,6 +1,7 @@
 Public Class frmMessageBox
     ''' <summary>
     ''' Exclamation shows the same icon as Warning, and Information falls to the default icon.
+    ''' Critical and Info are the names the DPM callers use for Error and Information.
     ''' </summary>
     Public Enum messageType As Integer
         [Error] = 0
@@ -8,6 +9,8 @@ Public Class frmMessageBox
         [Question]
         [Warning]
         [Exclamation]
+        Critical = [Error]
+        Info = [Information]
     End Enum
 
     Public Overloads Sub ShowDialog(ByVal message As String, _

@@ -483,9 +483,9 @@ Public Class frmMinozaConfig
         _minozaSettings.advanceGeneralData.slideSwitchGuideSetting = If(rbSlideSwitchGuideOff.Checked, OnOffSetting.Off, OnOffSetting.On)
 
         ' authorization settings
-        _minozaSettings.advanceGeneralData.fileDeletePermissionSetting = If(Me.chkDisableErase.Checked, EditFlag.Denied, EditFlag.Allow)
-        _minozaSettings.advanceGeneralData.menuSetPermissionSetting = If(Me.chkDisableMenu.Checked, EditFlag.Denied, EditFlag.Allow)
-        _minozaSettings.advanceGeneralData.rewButtonPermissionSetting = If(Me.chkDisableRewind.Checked, EditFlag.Denied, EditFlag.Allow)
+        _minozaSettings.advanceGeneralData.fileDeletePermissionSetting = If(Me.chkDisableErase.Checked, EditFlag.Denied, EditFlag.Allowed)
+        _minozaSettings.advanceGeneralData.menuSetPermissionSetting = If(Me.chkDisableMenu.Checked, EditFlag.Denied, EditFlag.Allowed)
+        _minozaSettings.advanceGeneralData.rewButtonPermissionSetting = If(Me.chkDisableRewind.Checked, EditFlag.Denied, EditFlag.Allowed)
         ' card select settings
         _minozaSettings.basicGeneralSet.activeMediaSetting = If(rbMicroSD.Checked, MediaSetting.Internal, MediaSetting.Removal)
         _minozaSettings.advanceGeneralData.removableMediaSetting = If(chkDisableSD.Checked, EnableSetting.Disable, EnableSetting.Enable)
@@ -500,7 +500,6 @@ Public Class frmMinozaConfig
     Private Sub SavePlaybackRecordingSettings()
         ' cue review setting
         _minozaSettings.basicPlaybackData.cueReviewSoundSetting = If(Me.rbCueSoundOff.Checked, OnOffSetting.Off, OnOffSetting.On)
-        Me.rbCueSoundOn.Checked = _minozaSettings.basicPlaybackData.cueReviewSoundSetting = OnOffSetting.On
         _minozaSettings.basicPlaybackData.cueReviewSpeedSetting = Convert.ToByte(Me.trckSpeed.Value)
 
         ' recording format setting

@@ -8,9 +8,12 @@ Public Class ucButtons
     Public Sub InitializeControl(ByVal modelName As String)
         ' Only items of type ComboboxItem are added to these combo boxes; SetComboBoxItem casts
         ' every item to that type.
-        For Each cmb As ComboBox In From c In Me.TableLayoutPanelButtons.Controls Where TypeOf c Is ComboBox Select cmbNewModeF1
+        For Each cmb As ComboBox In From c In Me.TableLayoutPanelButtons.Controls Where TypeOf c Is ComboBox Select c
             cmb.Items.Clear()
         Next
+        _newItems.Clear()
+        _stopItems.Clear()
+        _RecItems.Clear()
         ' List order is drop-down order, and Disable is always added last. Model names are matched
         ' exactly, and any other name gets only the base entries.
         _newItems.Add(New ComboboxItem("Folder", FunctionID.FolderButton))

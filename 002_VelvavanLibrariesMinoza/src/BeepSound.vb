@@ -1,0 +1,3 @@
+Public Enum BeepSound As Integer
+    UnSupport = &HFA
+End Enum

@@ -1,0 +1,3 @@
+Public Enum ButtonNotifyButtonKind As Integer
+    StatusNotify = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum ButtonNotifyEventKind As Integer
+    None = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum Country As Integer
+    Japan = 0
+End Enum

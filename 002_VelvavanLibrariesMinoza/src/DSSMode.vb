@@ -1,0 +1,4 @@
+Public Enum DSSMode As Integer
+    ClassicDss = 0
+    DssPro
+End Enum

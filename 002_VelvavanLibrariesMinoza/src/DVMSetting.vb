@@ -1,0 +1,3 @@
+Public Enum DVMSetting As Integer
+    [Off] = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum DeviceStatus As Integer
+    Ready = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum DirectrecFunctionID As Integer
+    Disable = 0
+End Enum

@@ -1,0 +1,4 @@
+Public Enum DownloadSetting As Integer
+    AllFiles = 0
+    EOLFiles
+End Enum

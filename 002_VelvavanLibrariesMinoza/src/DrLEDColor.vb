@@ -1,0 +1,3 @@
+Public Enum DrLEDColor As Integer
+    Red = 0
+End Enum

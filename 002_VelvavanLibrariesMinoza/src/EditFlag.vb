@@ -1,0 +1,4 @@
+Public Enum EditFlag As Integer
+    Allowed = 0
+    Denied
+End Enum

@@ -1,0 +1,3 @@
+Public Enum EncryptionStatus As Integer
+    NotEncrypted = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum EndMode As Integer
+    Finish = 0
+End Enum

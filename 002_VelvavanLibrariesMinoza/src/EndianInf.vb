@@ -1,0 +1,3 @@
+Public Enum EndianInf As Integer
+    LittleEndian = 0
+End Enum

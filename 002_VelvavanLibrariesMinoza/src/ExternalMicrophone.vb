@@ -1,0 +1,3 @@
+Public Enum ExternalMicrophone As Integer
+    Auto = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum LEDControlMode As Integer
+    UnSupport = &HFA
+End Enum

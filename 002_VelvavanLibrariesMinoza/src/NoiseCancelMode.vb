@@ -1,0 +1,3 @@
+Public Enum NoiseCancelMode As Integer
+    [Off] = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum ObjectWord As Integer
+    Unknown = 0
+End Enum

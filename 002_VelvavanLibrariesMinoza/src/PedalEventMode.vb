@@ -1,0 +1,3 @@
+Public Enum PedalEventMode As Integer
+    UnKnown = 0
+End Enum

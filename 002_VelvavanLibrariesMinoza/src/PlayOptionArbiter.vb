@@ -1,0 +1,3 @@
+Public Enum PlayOptionArbiter As Integer
+    UnSupport = &HFA
+End Enum

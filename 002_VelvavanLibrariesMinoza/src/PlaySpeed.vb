@@ -1,0 +1,3 @@
+Public Enum PlaySpeed As Integer
+    Normal = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum PlaySpeedMode As Integer
+    Nomal = 0
+End Enum

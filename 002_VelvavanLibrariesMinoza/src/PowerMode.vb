@@ -1,0 +1,3 @@
+Public Enum PowerMode As Integer
+    UnSupport = &HFA
+End Enum

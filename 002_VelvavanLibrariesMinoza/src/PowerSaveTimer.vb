@@ -1,0 +1,3 @@
+Public Enum PowerSaveTimer As Integer
+    [Off] = 0
+End Enum

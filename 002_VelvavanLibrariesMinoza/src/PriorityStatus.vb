@@ -1,0 +1,3 @@
+Public Enum PriorityStatus As Integer
+    Normal = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum ProcessWord As Integer
+    Unknown = 0
+End Enum

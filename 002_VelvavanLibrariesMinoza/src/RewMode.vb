@@ -1,0 +1,3 @@
+Public Enum RewMode As Integer
+    Nomal = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum SaveButton As Integer
+    NewOrFolder = 0
+End Enum

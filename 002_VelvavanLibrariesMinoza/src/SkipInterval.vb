@@ -1,0 +1,3 @@
+Public Enum SkipInterval As Integer
+    FileSkip = 0
+End Enum

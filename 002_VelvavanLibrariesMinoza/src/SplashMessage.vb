@@ -1,0 +1,4 @@
+Public Enum SplashMessage As Integer
+    TimeDayGreeting = 0
+    CustomMessage
+End Enum

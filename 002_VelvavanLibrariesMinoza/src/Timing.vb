@@ -1,0 +1,4 @@
+Public Enum Timing As Integer
+    PowerOn = 0
+    PowerOnAndSleepOut
+End Enum

@@ -1,0 +1,3 @@
+Public Enum VerbalCommentStatus As Integer
+    NotIncluded = 0
+End Enum

@@ -1,0 +1,3 @@
+Public Enum VoiceGuidVolume As Integer
+    Low = 0
+End Enum
