@@ -94,10 +94,21 @@ Public Class MinozaSettings
         Return ResultCode.Success
     End Function
 
+    ''' <summary>
+    ''' FolderPropertyList holds the SDK's enums, whose names are those of the library's own: they
+    ''' are written in a namespace of their own.
+    ''' </summary>
+    Private Shared Function Serializer() As XmlSerializer
+        Dim sdkNames As New XmlAttributeOverrides
+        For Each sdkEnum As Type In {GetType(olydvmgr.EnableSetting), GetType(olydvmgr.LockSetting), GetType(olydvmgr.OnOffSetting), GetType(olydvmgr.EncryptionFormat)}
+            sdkNames.Add(sdkEnum, New XmlAttributes() With {.XmlType = New XmlTypeAttribute() With {.[Namespace] = "olydvmgr"}})
+        Next
+        Return New XmlSerializer(GetType(MinozaSettings), sdkNames)
+    End Function
+
     Public Sub SaveToFile(ByVal fileName As String)
-        Dim MyXmlSerializer As New XmlSerializer(GetType(MinozaSettings))
         Using MyFileStream As New StreamWriter(fileName)
-            MyXmlSerializer.Serialize(MyFileStream, Me)
+            Serializer().Serialize(MyFileStream, Me)
         End Using
     End Sub
 
@@ -108,7 +119,7 @@ Public Class MinozaSettings
     Public Sub ImportSettingsFromFile(ByVal fileName As String)
         Dim MySettings As MinozaSettings
         Using MyFileStream As New StreamReader(fileName)
-            MySettings = DirectCast(New XmlSerializer(GetType(MinozaSettings)).Deserialize(MyFileStream), MinozaSettings)
+            MySettings = DirectCast(Serializer().Deserialize(MyFileStream), MinozaSettings)
         End Using
         With MySettings
             Me.dvrInfo = .dvrInfo

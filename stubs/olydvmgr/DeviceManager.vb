@@ -231,7 +231,7 @@ Namespace olydvmgr
 
         Friend Property AuthorID As String
             Get
-                Return Settings.GetValue("Device.AuthorID", "")
+                Return Settings.GetValue("Device.AuthorID", "AUTHOR")
             End Get
             Set(ByVal value As String)
                 Settings.SetValue("Device.AuthorID", value)

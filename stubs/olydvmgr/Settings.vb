@@ -843,7 +843,7 @@ Namespace olydvmgr
 
         Public Property AuthenticationLockSetting As Byte Implements IOLDMSecuritySetting.AuthenticationLockSetting
         Public Property EnableUINUnlock As Byte Implements IOLDMSecuritySetting.EnableUINUnlock
-        Public Property PINAuthenticationPermissionCount As Byte Implements IOLDMSecuritySetting.PINAuthenticationPermissionCount
+        Public Property PINAuthenticationPermissionCount As Byte = 5 Implements IOLDMSecuritySetting.PINAuthenticationPermissionCount
         Public Property PINAuthenticationTiming As Byte Implements IOLDMSecuritySetting.PINAuthenticationTiming
         Public Property PINCodeLockSetting As Byte Implements IOLDMSecuritySetting.PINCodeLockSetting
         Public Property SupportPINAuthentication As Byte Implements IOLDMSecuritySetting.SupportPINAuthentication
@@ -1117,9 +1117,15 @@ Namespace olydvmgr
 
         Public ReadOnly Property ButtonID(ByVal index As UShort) As Byte Implements IOLDMFunctionButtonSetting2.ButtonID
             Get
-                Return CByte(index + 1)
+                Return CByte(index)
             End Get
         End Property
+
+        ' F1 to F3 by mode: Folder, Priority, Information when new or stopped; Verbal, Index,
+        ' disabled when recording; Insert, Speed, Index when playing.
+        Private Shared ReadOnly NewOrStopDefaults As Byte() = {1, 2, 3}
+        Private Shared ReadOnly RecDefaults As Byte() = {12, 13, 0}
+        Private Shared ReadOnly PlayDefaults As Byte() = {10, 15, 13}
 
         Public Property FunctionButtonListLockSetting As Byte Implements IOLDMFunctionButtonSetting2.FunctionButtonListLockSetting
         Public Property RecButtonModeLockSetting As Byte Implements IOLDMFunctionButtonSetting2.RecButtonModeLockSetting
@@ -1129,7 +1135,7 @@ Namespace olydvmgr
 
         Public Property FunctionAtNewMode(ByVal index As UShort) As Byte Implements IOLDMFunctionButtonSetting2.FunctionAtNewMode
             Get
-                Return GetItem("FunctionAtNewMode", index, CByte(0))
+                Return GetItem("FunctionAtNewMode", index, NewOrStopDefaults(index))
             End Get
             Set(ByVal value As Byte)
                 SetItem("FunctionAtNewMode", index, value)
@@ -1138,7 +1144,7 @@ Namespace olydvmgr
 
         Public Property FunctionAtStopMode(ByVal index As UShort) As Byte Implements IOLDMFunctionButtonSetting2.FunctionAtStopMode
             Get
-                Return GetItem("FunctionAtStopMode", index, CByte(0))
+                Return GetItem("FunctionAtStopMode", index, NewOrStopDefaults(index))
             End Get
             Set(ByVal value As Byte)
                 SetItem("FunctionAtStopMode", index, value)
@@ -1147,7 +1153,7 @@ Namespace olydvmgr
 
         Public Property FunctionAtRecMode(ByVal index As UShort) As Byte Implements IOLDMFunctionButtonSetting2.FunctionAtRecMode
             Get
-                Return GetItem("FunctionAtRecMode", index, CByte(0))
+                Return GetItem("FunctionAtRecMode", index, RecDefaults(index))
             End Get
             Set(ByVal value As Byte)
                 SetItem("FunctionAtRecMode", index, value)
@@ -1156,7 +1162,7 @@ Namespace olydvmgr
 
         Public Property FunctionAtPlayMode(ByVal index As UShort) As Byte Implements IOLDMFunctionButtonSetting2.FunctionAtPlayMode
             Get
-                Return GetItem("FunctionAtPlayMode", index, CByte(0))
+                Return GetItem("FunctionAtPlayMode", index, PlayDefaults(index))
             End Get
             Set(ByVal value As Byte)
                 SetItem("FunctionAtPlayMode", index, value)
@@ -1179,12 +1185,13 @@ Namespace olydvmgr
         Implements IOLDMFootPedalSetting3
 
         Public Property FootPedalModeLockSetting As Byte Implements IOLDMFootPedalSetting3.FootPedalModeLockSetting
-        Public Property FootPedalModeSetting As Byte Implements IOLDMFootPedalSetting3.FootPedalModeSetting
-        Public Property FunctionAtFF As Byte Implements IOLDMFootPedalSetting3.FunctionAtFF
-        Public Property FunctionAtLISTEN As Byte Implements IOLDMFootPedalSetting3.FunctionAtLISTEN
-        Public Property FunctionAtREW As Byte Implements IOLDMFootPedalSetting3.FunctionAtREW
-        Public Property FunctionAtTOP As Byte Implements IOLDMFootPedalSetting3.FunctionAtTOP
-        Public Property OperationTypeSetting As Byte Implements IOLDMFootPedalSetting3.OperationTypeSetting
+        ' A transcription pedal pressed continuously: REW, PLAY and FF, the TOP pedal disabled.
+        Public Property FootPedalModeSetting As Byte = 43 Implements IOLDMFootPedalSetting3.FootPedalModeSetting
+        Public Property FunctionAtFF As Byte = 34 Implements IOLDMFootPedalSetting3.FunctionAtFF
+        Public Property FunctionAtLISTEN As Byte = 33 Implements IOLDMFootPedalSetting3.FunctionAtLISTEN
+        Public Property FunctionAtREW As Byte = 32 Implements IOLDMFootPedalSetting3.FunctionAtREW
+        Public Property FunctionAtTOP As Byte = 38 Implements IOLDMFootPedalSetting3.FunctionAtTOP
+        Public Property OperationTypeSetting As Byte = 1 Implements IOLDMFootPedalSetting3.OperationTypeSetting
 
         Public ReadOnly Property Version As UInteger = 310 Implements IOLDMFootPedalSetting3.Version
 

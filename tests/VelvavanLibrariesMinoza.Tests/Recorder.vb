@@ -55,6 +55,7 @@ Public Class Recorder
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.StopWaiting()
         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             frm.Dispose()
         Next
@@ -66,6 +67,8 @@ End Class
 ''' Finds the designer's controls by name, and answers a dialog that the code under test shows.
 ''' </summary>
 Public Module Ui
+    Private ReadOnly _waiting As New List(Of Timer)
+
     Public Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True).Single(), T)
     End Function
@@ -77,14 +80,30 @@ Public Module Ui
     ''' <summary>
     ''' Runs answer on the form of type T as soon as it is shown (modal dialogs included).
     ''' </summary>
-    Public Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
+    Public Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T), Optional ByVal isIt As Func(Of T, Boolean) = Nothing)
         Dim timer As New Timer() With {.Interval = 20}
+        _waiting.Add(timer)
         AddHandler timer.Tick, Sub()
-                                   Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                   Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (isIt Is Nothing OrElse isIt(f)))
                                    If frm Is Nothing Then Return
                                    timer.Dispose()
                                    answer(frm)
                                End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Stops waiting for the dialogs that a failed test never showed.
+    ''' </summary>
+    Public Sub StopWaiting()
+        _waiting.ForEach(Sub(t) t.Dispose())
+        _waiting.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Runs answer on the message box (MessageBox.Show) as soon as it is shown.
+    ''' </summary>
+    Public Sub WhenMessageShown(ByVal answer As Action(Of Form))
+        WhenShown(Of Form)(answer, Function(f) f.GetType().Name.Contains("MessageBox"))
     End Sub
 End Module
