@@ -131,7 +131,7 @@ Partial Public Class DPMConfig
     ''' Device disconnected event.
     ''' </summary>
     ''' <param name="deviceId">The device id - equals zero when one device is connected.</param>
-    Private Sub dpmctrl_DPMEventDeviceDisconnected(ByVal deviceId As Int32)
+    Private Sub dpmctrl_DPMEventDeviceDisconnected(ByVal deviceId As Int32) Handles dpmctrl.DPMEventDeviceDisconnected
         ' Once a disconnect has been handled, later disconnect events return here, so the
         ' message appears only once.
         If isDisconnected Then
@@ -147,7 +147,7 @@ Partial Public Class DPMConfig
     ''' Device ready event.
     ''' </summary>
     ''' <param name="deviceId">The device id - equals zero when one device is connected.</param>
-    Private Sub dpmctrl_DPMEventDeviceReady(ByVal deviceId As Int32)
+    Private Sub dpmctrl_DPMEventDeviceReady(ByVal deviceId As Int32) Handles dpmctrl.DPMEventDeviceReady
         ' A ready event that arrives after a disconnect is ignored so the form is not rebuilt
         ' while it is closing.
         If isDisconnected Then
@@ -224,7 +224,7 @@ Partial Public Class DPMConfig
             ' names and the rows after it hold the content values, so a device with 10 content
             ' entries gets 11 rows.
             For i As Integer = 0 To dpmSettings.KeywordContentCount
-                keywordDataTable.Rows.Add(String.Empty, String.Empty, String.Empty, String.Empty)
+                keywordDataTable.Rows.Add(Enumerable.Repeat(Of Object)(String.Empty, keywordDataTable.Columns.Count).ToArray())
             Next
 
             keywordOptionsDataTable.Rows.Clear()

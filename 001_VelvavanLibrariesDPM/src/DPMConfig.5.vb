@@ -196,7 +196,7 @@ Partial Public Class DPMConfig
                     Next
                 Else
                     dpmSettings.KeywordUsageString(i) = CStr(keywordDataTable.Rows(0)(i))
-                    For j As Integer = 0 To dpmSettings.KeywordContentCount - 1
+                    For j As Integer = 1 To dpmSettings.KeywordContentCount
                         ' With KeywordContentCount 10 and a 5-row table, rows 1 to 4 fill
                         ' slots 0 to 3. Slots that are not reached keep what dpmSettings
                         ' already held.
@@ -414,9 +414,9 @@ Partial Public Class DPMConfig
     Private Function GetSelectedItem(ByVal cmb As ComboBox, ByVal selectedItem As Object) As ComboboxItem
         Try
             ' The match is by Value, not by reference, so the instance returned comes from
-            ' cmb.Items itself. If nothing matches, or either side is not a ComboboxItem, the
-            ' result is Nothing.
-            Return CType(cmb.Items.Cast(Of Object)().Where(Function(item) CType(item, ComboboxItem).Value = CType(selectedItem, ComboboxItem).Value).Select(Function(item) item).FirstOrDefault(), ComboboxItem)
+            ' cmb.Items itself. selectedItem is the device value itself. If nothing matches, or an
+            ' item is not a ComboboxItem, the result is Nothing.
+            Return CType(cmb.Items.Cast(Of Object)().Where(Function(item) CType(item, ComboboxItem).Value = selectedItem).Select(Function(item) item).FirstOrDefault(), ComboboxItem)
         Catch ex As Exception
         End Try
         Return Nothing

@@ -289,7 +289,7 @@ Partial Public Class DPMConfig
         ' Row 2 must exist, because the guard above only covers an empty grid. Every cell in that
         ' row except the rule option column is cast to a checkbox cell. Running last, this pass
         ' can only re-enable cells and never locks one.
-        For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows(2).Cells.OfType(Of Object)().Where(Function(item) (CType(item, DataGridViewCell)).ColumnIndex <> DataGridViewComboBoxColumnRuleOption.Index).Select(Function(item) DirectCast(item, DataGridViewCheckBoxCell))
+        For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows(2).Cells.OfType(Of Object)().Where(Function(item) (CType(item, DataGridViewCell)).ColumnIndex <> colDescription.Index).Select(Function(item) DirectCast(item, DataGridViewCheckBoxCell))
             If dgKeywordOptions.Rows(0).Cells(cell.ColumnIndex).Value = False AndAlso dgKeywordOptions.Rows(1).Cells(cell.ColumnIndex).Value = False Then
                 SetCellEnabled(cell, True)
             End If

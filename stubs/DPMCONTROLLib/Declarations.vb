@@ -270,11 +270,13 @@ Namespace DPMCONTROLLib
         DPM_BTNCFG_INSERT_OVERWRITE = 27
     End Enum
 
-    ' Compared with the rows of the keyword-options grid: 0 Barcode, 1 Voice Command, 2 Mandatory.
+    ' Compared with the rows of DPMConfig's keyword options grid (0 Barcode, 1 Voice Command,
+    ' 2 Mandatory). No row is the record row: forcing the scan action and barcode rows from it
+    ' would set cells whose change applies the same rules again, without end.
     Public Enum dpmKeywordOptions
         dpmKWOBarcodeScan = 0
         dpmKWOScanAction = 1
-        dpmKWORecord = 2
+        dpmKWORecord = 3
     End Enum
 
     Public Interface IDPMFileList
