@@ -68,7 +68,10 @@ Public Class MinozaController
             RaiseEvent ToLog("[Minoza] Device connected. Device Serial Number is " & _device.storageDev.GetSerialNumber())
             RaiseEvent DeviceConnectNotify()
             _device.storageDev.FdInitialize()
-            If _config.IsSyncTime Then RaiseEvent ToLog("[Minoza] Clock synchronized: " & _device.SynchronizeDateTime().ToString())
+            If _config.IsSyncTime Then
+                Dim synchronized As Boolean = _device.SynchronizeDateTime()
+                RaiseEvent ToLog("[Minoza] Clock synchronized: " & synchronized.ToString())
+            End If
             ' As in DpmController, the offload takes the recordings that were there before the
             ' scheduled dictations came.
             RemoveOldSchedules()
@@ -133,7 +136,8 @@ Public Class MinozaController
             Using frm As New frmMinozaConfig(settings)
                 frm.StartPosition = FormStartPosition.CenterScreen
                 If frm.ShowDialog(parent) = DialogResult.OK Then
-                    RaiseEvent ToLog("[Minoza] Device settings saved: " & settings.SaveToDevice().ToString())
+                    result = settings.SaveToDevice()
+                    RaiseEvent ToLog("[Minoza] Device settings saved: " & result.ToString())
                 End If
             End Using
         Catch ex As Exception
