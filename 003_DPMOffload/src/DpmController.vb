@@ -1,5 +1,5 @@
 Imports System.IO
-Imports Velvavan.Libraries.DPM.frmMessageBox
+Imports Velvavan.Libraries.Minoza.frmMessageBox
 Imports DPMCONTROLLib
 Imports Velvavan.Libraries.DPM
 Imports System.Text.RegularExpressions
@@ -49,6 +49,7 @@ Public Class DpmController
             Else
                 ' Register the device
                 If Not Registration.RegisterRecorder(Nothing, Globals.DataPath, dpmDevice.MACAddress) Then
+                    dpmDevice = Nothing
                     Return
                 End If
             End If
@@ -512,7 +513,7 @@ Public Class DpmController
         '' Loop through all files
         Dim archivePath As String
         Dim convertPath As String
-        Dim dpmPath As String
+        Dim wavPath As String
 
         '' Setup folder paths
         If Not Directory.Exists(Path.Combine(DpmPath, "Archive")) Then Directory.CreateDirectory(Path.Combine(DpmPath, "Archive"))
@@ -528,10 +529,10 @@ Public Class DpmController
 
             If File.Exists(archivePath) Then archivePath = Path.Combine(DpmPath, String.Format("Archive\{0}R{1:MMddyyyyHHmmss}{2}", Path.GetFileNameWithoutExtension(fileName), Now(), Path.GetExtension(fileName)))
             convertPath = Path.Combine(DataPath, String.Format("Convert\{0}.wav", Path.GetFileNameWithoutExtension(fileName)))
-            dpmPath = Path.Combine(DpmPath, Path.GetFileNameWithoutExtension(fileName) & ".wav")
-            If File.Exists(dpmPath) Then dpmPath = Path.Combine(DpmPath, String.Format("{0}R{1:MMddyyyyHHmmss}.wav", Path.GetFileNameWithoutExtension(fileName), Now()))
+            wavPath = Path.Combine(DpmPath, Path.GetFileNameWithoutExtension(fileName) & ".wav")
+            If File.Exists(wavPath) Then wavPath = Path.Combine(DpmPath, String.Format("{0}R{1:MMddyyyyHHmmss}.wav", Path.GetFileNameWithoutExtension(fileName), Now()))
 
-            If (Not CheckDiskSpace(Path.GetDirectoryName(dpmPath))) Then
+            If (Not CheckDiskSpace(Path.GetDirectoryName(wavPath))) Then
                 ShowMessage("Not enough PC disk space to offload files from the Device. Please correct and retry...", "Download Error", messageType.Warning)
                 Return filesProcessed
             End If
@@ -546,11 +547,11 @@ Public Class DpmController
 
             '' Convert and save the audio file on the PC
             CurrentProcess = "Converting File " & Path.GetFileName(fileName)
-            Logging.Write(String.Format("Converting File ""{0}"" to ""{1}""", Path.GetFileName(fileName), dpmPath))
+            Logging.Write(String.Format("Converting File ""{0}"" to ""{1}""", Path.GetFileName(fileName), wavPath))
             ConvertFile(archivePath, convertPath)
             If Not File.Exists(convertPath) Then Return filesProcessed
 
-            File.Move(convertPath, dpmPath)
+            File.Move(convertPath, wavPath)
 
             '' Delete original file on the device
             If dpmDevice Is Nothing Then Return filesProcessed
