@@ -41,18 +41,18 @@ Public Class DpmController
             _passcode = String.Empty
             Logging.Write("Device Ready - ID = " & deviceId.ToString())
 
-            dpmDevice = dpmCtrl.DPMDevice(deviceId)
-            Logging.Write("[DPM] Device connected. Device Serial Number is " & dpmDevice.MACAddress)
+            Dim device As IDPMDevice = dpmCtrl.DPMDevice(deviceId)
+            Logging.Write("[DPM] Device connected. Device Serial Number is " & device.MACAddress)
 
-            If dpmDevice.MACAddress.Length >= 8 Then
-                Logging.Write("Serial number: " & dpmDevice.MACAddress & " is invalid.  Bypassing Registration check.")
+            If device.MACAddress.Length >= 8 Then
+                Logging.Write("Serial number: " & device.MACAddress & " is invalid.  Bypassing Registration check.")
             Else
                 ' Register the device
-                If Not Registration.RegisterRecorder(Nothing, Globals.DataPath, dpmDevice.MACAddress) Then
-                    dpmDevice = Nothing
+                If Not Registration.RegisterRecorder(Nothing, Globals.DataPath, device.MACAddress) Then
                     Return
                 End If
             End If
+            dpmDevice = device
 
             ' Update UI based on status
             appParentForm.UpdateDpmStatus()

@@ -169,8 +169,16 @@ Public Class DpmOffloadTests
             prog.Recorder()
             prog.AddRecording(prog.Folder, "E0001.dss")
             Dim serial As String = Nothing
+            ' While the wizard is open, the tray menu reaches nothing on the recorder; closing it cancels.
             prog.Answer = Sub(f)
-                              serial = Find(Of Label)(f, "lblSerialNumber").Text
+                              Assert.IsType(Of frmDPMRegWizard)(f)
+                              If serial Is Nothing Then
+                                  serial = Find(Of Label)(f, "lblSerialNumber").Text
+                                  prog.Main.mnuDownloadNow.PerformClick()
+                                  prog.Main.mnuSynchronizeClock.PerformClick()
+                                  prog.Main.mnuConfigureDPM.PerformClick()
+                                  Assert.False(Directory.Exists(prog.DpmPath))
+                              End If
                               f.Close()
                           End Sub
             prog.Start()
@@ -180,6 +188,8 @@ Public Class DpmOffloadTests
             Assert.False(Directory.Exists(prog.DpmPath))
             Assert.Equal("Unit Serial Number: " & Program.Serial, serial)
             Assert.StartsWith("The connected device has not been registered", Assert.Single(prog.Messages))
+            Assert.Equal("", prog.Setting("DateTimeSynchronized"))
+            Assert.Contains("DPM: not connected", prog.Tray())
             Assert.True(File.Exists(Path.Combine(prog.Folder, "E0001.dss")))
             Assert.Empty(Directory.GetFiles(Path.Combine(prog.DataPath, "License")))
         End Using
