@@ -75,7 +75,7 @@ namespace Velvavan.Audio
                 stream.Seek(wavTarget.DataOffset + insertOffset, SeekOrigin.Begin);	// beginning of insert offset
 
                 // When the insert point is inside the audio, everything from it to the end of the
-                // data is saved to a temp file, then the target is truncated there.
+                // data is saved to a temp file. The target is then truncated there in any case.
                 if (wavTarget.DataLength - insertOffset > 0)
                 {
                     tempFileName = Path.GetTempFileName();
@@ -101,11 +101,11 @@ namespace Velvavan.Audio
                             }
                         }
                     }
-                    //
-                    // 3.  Truncate the file at wavTarget.DataOffset + insertPos
-                    //
-                    stream.SetLength(wavTarget.DataOffset + insertOffset);
                 }
+                //
+                // 3.  Truncate the file at wavTarget.DataOffset + insertPos
+                //
+                stream.SetLength(wavTarget.DataOffset + insertOffset);
 
                 //
                 // 4.  Write insert audio into file for wavInsert.DataLength bytes.

@@ -159,7 +159,7 @@ namespace Velvavan.Audio
 			start = Math.Min(start, wavReader.DataLength);
 			using (var stream = fileInfo.Open(FileMode.Open, FileAccess.ReadWrite))
 			{
-				var restOfData = stream.Length - end;
+				var restOfData = stream.Length - (wavReader.DataOffset + end);
 
 				if (restOfData > 0)
 				{

@@ -94,7 +94,7 @@ namespace Velvavan.Audio.Tests
         }
 
         [Fact]
-        public void WAVMerger_InsertsAudioAtOffset()
+        public void WAVMerger_InsertsAudioAtOffsetAndAtTheEnd()
         {
             var target = Audio(600, 1);
             var insert = Audio(200, 50);
@@ -104,6 +104,9 @@ namespace Velvavan.Audio.Tests
             Assert.Equal(target.Take(200).Concat(insert).Concat(target.Skip(200)), Data(path));
             Assert.False(File.Exists(insertPath));
             Assert.Throws<ApplicationException>(() => WAVMerger.MergeAudioFiles(path, Wav("r.wav", insert, 16000), 0, false));
+            var odd = Wav("o.wav", Audio(601, 1), after: Audio(10, 9));
+            WAVMerger.MergeAudioFiles(odd, Wav("e.wav", insert), 9999, false);
+            Assert.Equal(Audio(601, 1).Concat(insert), Data(odd));
         }
 
         [Fact]
@@ -158,13 +161,13 @@ namespace Velvavan.Audio.Tests
         }
 
         [Fact]
-        public void WAVUtils_DeletesBlockAndKeepsTrailingChunk()
+        public void WAVUtils_DeleteShorterThanHeader_KeepsTrailingChunkLast()
         {
             var target = Audio(600, 1);
             var path = Wav("t.wav", target, after: Audio(10, 9));
-            WAVUtils.DeleteBlock(path, 100, 300);
-            Assert.Equal(target.Take(100).Concat(target.Skip(300)), Data(path));
-            Assert.Equal(Audio(10, 9), File.ReadAllBytes(path).Skip(44 + 400 + 8).ToArray());
+            WAVUtils.DeleteBlock(path, 100, 120);
+            Assert.Equal(target.Take(100).Concat(target.Skip(120)), Data(path));
+            Assert.Equal(Audio(10, 9), File.ReadAllBytes(path).Skip(44 + 580 + 8).ToArray());
         }
 
         [Fact]
