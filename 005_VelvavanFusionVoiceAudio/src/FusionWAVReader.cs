@@ -253,12 +253,14 @@ namespace Velvavan.FusionVoice.Audio
 			// other chunks would take those chunks with them.
 			bw.BaseStream.SetLength( _xmlStart );
 			bw.BaseStream.Seek( 0, SeekOrigin.End );
-			// The data chunk is padded to an even length by writing a zero and raising its size
-			// field, so the XML chunks that follow begin on an even offset.
+			// The data chunk is padded to an even length by raising its size field over the pad
+			// byte, written as a zero only if the file lacks it, so the XML chunks that follow
+			// begin on an even offset.
 			if( _dataLength % 2 == 1 )
 			{
 				_dataLength++; 
-				bw.Write((byte)0);
+				if( bw.BaseStream.Length < _dataOffset + _dataLength )
+					bw.Write((byte)0);
 				bw.BaseStream.Seek( _dataOffset - 4, SeekOrigin.Begin );
 				bw.Write( BitConverter.GetBytes( _dataLength ) );
 				bw.BaseStream.Seek( 0, SeekOrigin.End );
@@ -344,7 +346,8 @@ namespace Velvavan.FusionVoice.Audio
 			if( _dataLength % 2 == 1 )
 			{
 				_dataLength++; 
-				bw.Write((byte)0);
+				if( bw.BaseStream.Length < _dataOffset + _dataLength )
+					bw.Write((byte)0);
 				bw.BaseStream.Seek( _dataOffset - 4, SeekOrigin.Begin );
 				bw.Write( BitConverter.GetBytes( _dataLength ) );
 				bw.BaseStream.Seek( 0, SeekOrigin.End );

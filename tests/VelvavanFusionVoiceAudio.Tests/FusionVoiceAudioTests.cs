@@ -90,7 +90,7 @@ namespace Velvavan.FusionVoice.Audio.Tests
         [Fact]
         public void FusionWAVReader_WriteXML_RewritesTheChunksAfterTheAudio()
         {
-            var path = Riff("f.wav", "fmt ", Fmt(), "data", Audio(600), "DXML", "<d>1</d>", "TXML", "<t/>");
+            var path = Riff("f.wav", "fmt ", Fmt(), "data", Audio(601), "DXML", "<d>1</d>", "TXML", "<t/>");
             var reader = Read(path);
             reader.DXML = "<d>two</d>";
             reader.TXML = "";
@@ -100,16 +100,16 @@ namespace Velvavan.FusionVoice.Audio.Tests
             Assert.Equal("<d>two</d>", again.DXML);
             Assert.Equal("", again.TXML);
             Assert.Equal("<i/>", again.IXML);
-            Assert.Equal(Audio(600), again.GetDataChunk());
+            Assert.Equal(Audio(601), again.GetDataChunk().Take(601));
             Assert.Equal(new FileInfo(path).Length - 8, BitConverter.ToInt32(File.ReadAllBytes(path), 4));
         }
 
         [Fact]
         public void FusionWAVReader_RemoveXMLChunks_LeavesFormatAndAudio()
         {
-            var path = Riff("f.wav", "fmt ", Fmt(), "data", Audio(600), "DXML", "<d>1</d>");
+            var path = Riff("f.wav", "fmt ", Fmt(), "data", Audio(601), "DXML", "<d>1</d>");
             Read(path).RemoveXMLChunks();
-            Assert.Equal(644, new FileInfo(path).Length);
+            Assert.Equal(646, new FileInfo(path).Length);
             Assert.Equal("", Read(path).DXML);
             Assert.Throws<ApplicationException>(() => new FusionWAVReader(path).RemoveXMLChunks());
         }
@@ -145,15 +145,16 @@ namespace Velvavan.FusionVoice.Audio.Tests
             var path = Path.Combine(_dir, "w.wav");
             var file = WAVFile.CreateEmptyWAVFile(path);
             file.WriteChunk(new FormatChunk(Fmt()));
-            file.WriteChunk(new DataChunk(Audio(600)));
+            file.WriteChunk(new DataChunk(Audio(601)));
             var xml = new XmlDocument();
             xml.LoadXml("<dictation author=\"A\"/>");
             file.WriteChunk(new DXMLChunk(xml));
             Assert.Equal(new[] { "fmt ", "data", "DXML" }, file.GetChunkNames());
+            Assert.Equal("DXML", Encoding.ASCII.GetString(File.ReadAllBytes(path), 12 + 24 + 8 + 602, 4));
             Assert.Equal(8000u, ((FormatChunk)file.ReadChunk("fmt ")).SampleRate);
-            Assert.Equal(Audio(600), file.ReadChunk("data").Data);
+            Assert.Equal(Audio(601), file.ReadChunk("data").Data);
             Assert.Equal("A", ((DXMLChunk)file.ReadChunk("DXML")).XmlData.DocumentElement.GetAttribute("author"));
-            Assert.Equal(600, file.GetChunkLength("data"));
+            Assert.Equal(601, file.GetChunkLength("data"));
             file.RemoveChunk("DXML");
             Assert.Equal(new[] { "fmt ", "data" }, file.GetChunkNames());
             Assert.Null(file.ReadChunk("DXML"));

@@ -187,7 +187,7 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     else
                     {
                         r.BaseStream.Seek(chunksize, SeekOrigin.Current);
-                        if (r.BaseStream.Position < r.BaseStream.Length - 1 && chunksize % 2 == 1)
+                        if (r.BaseStream.Position < r.BaseStream.Length && chunksize % 2 == 1)
                         {
                             if (r.ReadByte() != 0)
                             {
@@ -198,8 +198,8 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     }
                 }
 
-                // If no chunk matched, the position is at or near the end of the file, so the
-                // chunk is appended there.
+                // If no chunk matched, the position is at the end of the file, past the last pad
+                // byte, so the chunk is appended there.
                 w.BaseStream.SetLength(w.BaseStream.Position);
                 w.Write(enc.GetBytes(chunk.Name));
                 w.Write(chunk.Data.Length);
@@ -253,7 +253,7 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     else
                     {
                         r.BaseStream.Seek(chunksize, SeekOrigin.Current);
-                        if (r.BaseStream.Position < r.BaseStream.Length - 1 && chunksize % 2 == 1)
+                        if (r.BaseStream.Position < r.BaseStream.Length && chunksize % 2 == 1)
                         {
                             if (r.ReadByte() != 0)
                             {
