@@ -16,7 +16,7 @@ namespace Velvavan.FusionVoice.Audio
             }
             AudioCodec[] fusCodecs = new AudioCodec[] { AudioCodec.GSM, AudioCodec.GSM, AudioCodec.G711, AudioCodec.G711, 
                                                         AudioCodec.PCM, AudioCodec.PCM, AudioCodec.PCM };
-            // For example, index 5 gives PCM, 11025 Hz, 8 bits, and index 0 gives GSM610, 6000 Hz,
+            // For example, index 5 gives PCM, 11025 Hz, 8 bits, and index 0 gives GSM, 6000 Hz,
             // 4 bits.
             int[] fusRates = new int[] { 6000, 8000, 6000, 8000, 8000, 11025, 8000 };
             int[] fusBits = new int[] { 4, 4, 8, 8, 8, 8, 8 };

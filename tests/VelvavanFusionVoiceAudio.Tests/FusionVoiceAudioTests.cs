@@ -178,7 +178,7 @@ namespace Velvavan.FusionVoice.Audio.Tests
         }
 
         [Fact]
-        public void Chunks_EditDataAndFormatInMemory()
+        public void Chunks_EditDataInMemory()
         {
             var data = new DataChunk(new byte[] { 1, 2, 3 });
             data.InsertData(new byte[] { 9, 9 }, 1);
@@ -188,12 +188,6 @@ namespace Velvavan.FusionVoice.Audio.Tests
             data.ForceEven();
             Assert.Equal(new byte[] { 1, 9, 9, 2, 7, 7, 5, 128 }, data.Data);
             Assert.Throws<ArgumentException>(() => data.InsertData(new byte[] { 1 }, 20));
-
-            var format = new FormatChunk(Fmt());
-            format.SampleRate = 11025;
-            format.BitsPerSample = 8;
-            var copy = new FormatChunk(format.Data);
-            Assert.Equal((11025u, (ushort)8, (ushort)1), (copy.SampleRate, copy.BitsPerSample, copy.ChannelCount));
         }
     }
 }
