@@ -84,8 +84,8 @@ Public Class MinozaController
     End Sub
 
     ''' <summary>
-    ''' Downloads the recordings of the connected recorder into Config.DownloadPath: copied as
-    ''' they are, or saved as WAV in Config.ConversionFormat.
+    ''' Downloads the recordings of the connected recorder (its finished ones only, when it is set
+    ''' so) into Config.DownloadPath: copied as they are, or saved as WAV in Config.ConversionFormat.
     ''' </summary>
     Public Sub DownloadFiles()
         If _device Is Nothing Then Return
@@ -94,9 +94,12 @@ Public Class MinozaController
 
     Private Sub DownloadFiles(ByVal fileNames As List(Of String))
         Try
+            ' As DpmController's download filter: the recorder may be set to give its finished (EOL) files only.
+            Dim dictation As DictationSetting = Nothing
+            Dim finishedOnly As Boolean = _device.storageDev.odiDev.systemInfo.system3Info.GetDictationSetting(dictation) = ResultCode.Success AndAlso dictation.downloadFileSetting = DownloadSetting.EOLFiles
             Dim files As New MinozaDataSet.ODIDataTable
             For Each fileName As String In fileNames
-                AddFileRow(files, fileName)
+                AddFileRow(files, fileName, finishedOnly)
             Next
             RaiseEvent ToLog(String.Format("[Minoza] {0} files on the device", files.Count))
             If files.Count = 0 Then Return
@@ -161,7 +164,7 @@ Public Class MinozaController
         Return fileNames
     End Function
 
-    Private Sub AddFileRow(ByVal files As MinozaDataSet.ODIDataTable, ByVal fileName As String)
+    Private Sub AddFileRow(ByVal files As MinozaDataSet.ODIDataTable, ByVal fileName As String, ByVal finishedOnly As Boolean)
         Dim storage As StorageDevice = _device.storageDev
         Dim handle As UInteger
         If storage.FdSelectFile(handle, fileName) <> FileDownloadSDKResult.FD_S_OK Then Return
@@ -186,6 +189,7 @@ Public Class MinozaController
             storage.FdDssGetRecStartDateTime(handle, startDate)
             storage.FdDssGetRecEndDateTime(handle, endDate)
             storage.FdDssGetOptionItems(handle, options)
+            If finishedOnly AndAlso status <> StatusWord.Finished Then Return
 
             Dim row As MinozaDataSet.ODIRow = files.NewODIRow()
             row.ObjectID = Guid.NewGuid()

@@ -70,6 +70,8 @@ Public Class MinozaSettings
     ''' </summary>
     Public Function SaveToDevice() As ResultCode
         Dim sys3 As SystemInformationSinceVer3 = device.storageDev.odiDev.systemInfo.system3Info
+        ' dvrInfo, written last, carries the folder names the dialog edits, not those read at load.
+        dvrInfo.folderNameList = folderPropertyList.folderNameList
         Return FirstFailure(New ResultCode() { _
             sys3.SetBasicGeneralSetting(basicGeneralSet), _
             sys3.SetAdvancedGeneralSetting(advanceGeneralData), _

@@ -42,6 +42,7 @@ Partial Class frmMinozaAddAuthor
         '
         'btnOK
         '
+        Me.btnOK.Enabled = False
         Me.btnOK.Location = New System.Drawing.Point(160, 93)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(75, 23)

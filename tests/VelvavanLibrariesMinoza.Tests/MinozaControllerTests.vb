@@ -73,6 +73,15 @@ Public Class MinozaControllerTests
     End Sub
 
     <Fact>
+    Public Sub RecorderSetToFinishedFilesOnly_KeepsItsUnfinishedRecordings()
+        _rec.AddRecording(_rec.Internal, "DS1.dss", 0.2, "StatusWord=4")
+        _rec.AddRecording(_rec.Internal, "DS2.dss", 0.2, "StatusWord=2")
+        File.WriteAllText(Path.Combine(_rec.Folder, "device.ini"), "DictationSetting.DownloadFileSetting=1")
+        Assert.Equal({"DS1.wav"}, Offload(Sub(c) c.DeleteAfterDownload = True))
+        Assert.True(File.Exists(Path.Combine(_rec.Internal, "DS2.dss")))
+    End Sub
+
+    <Fact>
     Public Sub NoConversion_CopiesTheRecordingAsItIs()
         Dim recording As String = _rec.AddRecording(_rec.Internal, "DS1.ds2", 0.2)
         Assert.Equal({"DS1.ds2"}, Offload(Sub(c) c.ConversionFormat = AudioFormats.NoConversion))

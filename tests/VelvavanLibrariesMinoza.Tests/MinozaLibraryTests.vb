@@ -126,11 +126,14 @@ Public Class MinozaLibraryTests
     End Sub
 
     <Fact>
-    Public Sub frmMinozaConfig_AddAuthorAndWorktypeWithOptionItem()
+    Public Sub frmMinozaConfig_AddAuthorAndWorktypeWithOptionItem_AnEmptyAuthorIDIsNotConfirmed()
         Dim settings As MinozaSettings = LoadSettings()
+        Dim emptyID As DialogResult
         Configure(settings, Sub(f)
                                 SelectTab(f, "tpAuthorList")
                                 WhenShown(Of frmMinozaAddAuthor)(Sub(a)
+                                                                     Click(a, "btnOK")
+                                                                     emptyID = a.DialogResult
                                                                      Find(Of TextBox)(a, "txtAuthorID").Text = "bob"
                                                                      Click(a, "btnOK")
                                                                  End Sub)
@@ -147,16 +150,18 @@ Public Class MinozaLibraryTests
                                                                    End Sub)
                                 Click(Find(Of UserControl)(f, "UcWorktypeList"), "btnAdd")
                             End Sub)
+        Assert.Equal(DialogResult.None, emptyID)
         Assert.Contains("BOB", settings.authorProfileList.authorIDList)
         Dim index As Integer = Array.IndexOf(settings.workTypeList.workTypeNameList, "MEMO")
         Assert.Equal("PATIENT", settings.workTypeList.optionItemDataList(index).labelList(0))
     End Sub
 
     <Fact>
-    Public Sub frmMinozaConfig_FolderPasswordAndPinDialogs()
+    Public Sub frmMinozaConfig_FolderRenameReachesTheRecorder_PasswordAndPinDialogs()
         Dim settings As MinozaSettings = LoadSettings()
         Configure(settings, Sub(f)
                                 SelectTab(f, "tpFolders")
+                                Find(Of TextBox)(f, "txtFolderName").Text = "Letters"
                                 WhenShown(Of frmMinozaEncryptionPassword)(Sub(p)
                                                                               Find(Of TextBox)(p, "txtPassword").Text = "secret1"
                                                                               Find(Of TextBox)(p, "txtConfirmPass").Text = "secret1"
@@ -168,6 +173,8 @@ Public Class MinozaLibraryTests
                                 Click(f, "btnPinCode")
                             End Sub)
         Assert.Equal("secret1", settings.folderPropertyList.encryptionPasswardList(0))
+        Assert.Equal(ResultCode.Success, settings.SaveToDevice())
+        Assert.Equal("Letters", LoadSettings().folderPropertyList.folderNameList(0))
         Dim odi As ODIDevice = settings.device.storageDev.odiDev
         Assert.Equal(ResultCode.ResError, odi.systemInfo.system3Info.SetPinCode("1111", "1357"))
         Assert.Equal(ResultCode.Success, odi.systemInfo.system3Info.SetPinCode("2468", "1357"))
