@@ -500,6 +500,7 @@ Public Class frmMinozaConfig
     Private Sub SavePlaybackRecordingSettings()
         ' cue review setting
         _minozaSettings.basicPlaybackData.cueReviewSoundSetting = If(Me.rbCueSoundOff.Checked, OnOffSetting.Off, OnOffSetting.On)
+        Me.rbCueSoundOn.Checked = _minozaSettings.basicPlaybackData.cueReviewSoundSetting = OnOffSetting.On
         _minozaSettings.basicPlaybackData.cueReviewSpeedSetting = Convert.ToByte(Me.trckSpeed.Value)
 
         ' recording format setting

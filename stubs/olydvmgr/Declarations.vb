@@ -5,8 +5,6 @@
 ' (DeviceManagerID in MinozaClass.vb); the stand-in finds the interface it hands out by them.
 ' Names keep the callers' spelling (VenderID, LcdContrastSettting, EncryptionPassward,
 ' OptionItemBarcorde..., AlaramScheduleSetting).
-Imports System
-Imports System.Runtime.InteropServices
 
 Namespace olydvmgr
 

@@ -2,12 +2,6 @@
 ' A recorder is a subfolder of the folder named by the environment variable MINOZA_RECORDERS.
 ' Creating or removing such a subfolder while the program runs connects or disconnects that
 ' recorder: the manager polls the folder and tells its advised sinks.
-Imports System
-Imports System.Collections.Generic
-Imports System.IO
-Imports System.Linq
-Imports System.Runtime.InteropServices
-Imports System.Threading
 
 Namespace olydvmgr
 

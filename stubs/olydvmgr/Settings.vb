@@ -1,8 +1,6 @@
 ' Stand-in for the Minoza recorder SDK (olydvmgr): the recorder information and settings objects
 ' handed out by QueryODIInterface. The information is fixed; the settings start from the device
 ' defaults below and are kept in the recorder's device.ini (see SettingsBase).
-Imports System
-Imports System.Runtime.InteropServices
 
 Namespace olydvmgr
 

@@ -1,12 +1,6 @@
 ' Stand-in for the Minoza recorder SDK (olydvmgr): the key=value files that hold what a recorder
 ' keeps (device.ini in the recorder's folder, <recording>.info beside each recording), and the
 ' base of the settings objects handed out by QueryODIInterface.
-Imports System
-Imports System.Collections.Generic
-Imports System.Globalization
-Imports System.IO
-Imports System.Linq
-Imports System.Reflection
 
 Namespace olydvmgr
 

@@ -2,14 +2,6 @@
 ' calls. The volumes are the subfolders of the recorder's folder. A recording is PCM WAV data
 ' under its .dss/.ds2 name; what the recorder knows of it is read from <recording>.info beside it
 ' (key=value lines). Saving as WAV writes its audio in the requested PCM format, resampled by sox.
-Imports System
-Imports System.Collections.Generic
-Imports System.Diagnostics
-Imports System.Globalization
-Imports System.IO
-Imports System.Linq
-Imports System.Runtime.InteropServices
-Imports System.Text
 
 Namespace olydvmgr
 
