@@ -196,7 +196,7 @@ Partial Public Class DPMConfig
                     Next
                 Else
                     dpmSettings.KeywordUsageString(i) = CStr(keywordDataTable.Rows(0)(i))
-                    For j As Integer = 1 To dpmSettings.KeywordContentCount
+                    For j As Integer = 0 To dpmSettings.KeywordContentCount
                         ' With KeywordContentCount 10 and a 5-row table, rows 1 to 4 fill
                         ' slots 0 to 3. Slots that are not reached keep what dpmSettings
                         ' already held.

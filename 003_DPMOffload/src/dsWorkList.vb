@@ -31,7 +31,7 @@ Partial Public Class dsWorkList
             Columns.Add("InstructionFile", GetType(Boolean))
             Columns.Add("EOL", GetType(Boolean))
             Columns.Add("CompressionMode", GetType(String))
-            Columns.Add("BarCode", GetType(String)).MaxLength = 30
+            Columns.Add("BarCode", GetType(String))
             ' Hidden in the grid: frmSelectFiles reads the chosen files' paths from it.
             Columns.Add("FullPath", GetType(String))
         End Sub

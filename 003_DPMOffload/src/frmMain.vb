@@ -28,7 +28,6 @@ Public Class frmMain
         Globals.DpmPath = If(String.IsNullOrEmpty(My.Settings.DpmPath), Path.Combine(DataPath, "DPM"), My.Settings.DpmPath)
         Globals.SchedulePath = If(String.IsNullOrEmpty(My.Settings.SchedulePath), Path.Combine(DataPath, "Schedule"), My.Settings.SchedulePath)
         Globals.isSynchTime = My.Settings.isSynchTime
-        Logging.Write(String.Format("Program started. DPM files go to {0}, schedules come from {1}.", DpmPath, SchedulePath))
     End Sub
 
     ''' <summary>
@@ -47,7 +46,6 @@ Public Class frmMain
         NotifyIconDPM.Visible = False
         If dpmctrl IsNot Nothing Then dpmctrl.Dispose()
         If minozaControl IsNot Nothing Then minozaControl.Dispose()
-        Logging.Write("Program closed.")
     End Sub
 
 #End Region

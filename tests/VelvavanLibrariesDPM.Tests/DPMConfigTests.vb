@@ -46,7 +46,6 @@ Public Class DPMConfigTests
         Return Find(Of DataGridView)(cfg, grid).Rows(row).Cells(col)
     End Function
 
-    ' Also fails when the device-ready handler is not wired: the dialog then closes at once.
     <Fact>
     Public Sub EveryTabShowsTheRecordersSettings()
         Using rec As New Recorder("FirmwareVersion=2.10", "DeviceSettings.DeviceBeep=True", "DeviceSettings.RecordingProfile.2.RecordingMode=8",
