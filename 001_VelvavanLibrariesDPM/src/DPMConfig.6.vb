@@ -269,7 +269,7 @@ Partial Public Class DPMConfig
         For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = DPMCONTROLLib.dpmKeywordOptions.dpmKWOScanAction AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType))).Select(Function(c) DirectCast(c.item, DataGridViewCheckBoxCell))
             ' Cells are only ever forced to True here. With a count of 0 or 1, the cell is
             ' unlocked but keeps its current value.
-            If recordCount > 1 Then
+            If recordCount > 1 AndAlso Not True.Equals(cell.Value) Then
                 cell.Value = True
             End If
 
@@ -279,7 +279,7 @@ Partial Public Class DPMConfig
         ' Same rule as above, with the dpmKWORecord row driving the dpmKWOBarcodeScan row.
         Dim barcodeCount As Integer = dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = DPMCONTROLLib.dpmKeywordOptions.dpmKWORecord AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType))).Select(Function(c) c.item).Count()
         For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = DPMCONTROLLib.dpmKeywordOptions.dpmKWOBarcodeScan AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType))).Select(Function(c) DirectCast(c.item, DataGridViewCheckBoxCell))
-            If barcodeCount > 1 Then
+            If barcodeCount > 1 AndAlso Not True.Equals(cell.Value) Then
                 cell.Value = True
             End If
 

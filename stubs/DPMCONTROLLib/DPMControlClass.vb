@@ -9,8 +9,6 @@
 ' thread has one); without one, the first look is made inside Initialize and later ones on a timer
 ' thread. What an event handler throws is caught here, as a COM caller sees only an error code.
 
-Imports System.Threading
-
 Namespace DPMCONTROLLib
 
     Public Class DPMControlClass

@@ -271,8 +271,7 @@ Namespace DPMCONTROLLib
     End Enum
 
     ' Compared with the rows of DPMConfig's keyword options grid (0 Barcode, 1 Voice Command,
-    ' 2 Mandatory). No row is the record row: forcing the scan action and barcode rows from it
-    ' would set cells whose change applies the same rules again, without end.
+    ' 2 Mandatory). No row is the record row.
     Public Enum dpmKeywordOptions
         dpmKWOBarcodeScan = 0
         dpmKWOScanAction = 1

@@ -7,9 +7,8 @@
 '   DeviceCapacilities.Security=True, DeviceCapacilities.KeywordVoiceCommandMax.0=5, ...
 '   DeviceSettings.DeviceBeep=True, DeviceSettings.KeywordContentString.0.3=Memo, ...
 ' The stand-in itself writes LastButtonEvent, DisplaySymbol and DateTimeSynchronized there.
-' Enums are kept as numbers, Booleans as True/False; a missing key reads as 0, False or "".
-
-Imports System.Runtime.InteropServices
+' Enums are kept as numbers, Booleans as True/False; a missing key reads as 0, False or "" (a
+' recording format as dpmDss1Sp, as a recorder always has one).
 
 Namespace DPMCONTROLLib
 

@@ -7,9 +7,8 @@
 '   RecordingStartDate, RecordingStartTime, RecordingEndDate, RecordingEndTime
 '   (e.g. 2024-05-31 and 14:05:00), KeywordContentString.0 .. KeywordContentString.3,
 '   EncryptionPassword (set: the recording is encrypted; Decrypt wants this password).
-' A missing key reads as 0, False or ""; a missing date or time as the file's last write time.
-
-Imports System.Globalization
+' A missing key reads as 0, False or ""; a missing date or time as the file's last write time, a
+' missing DictationLength as the length of the audio.
 
 Namespace DPMCONTROLLib
 
@@ -28,6 +27,22 @@ Namespace DPMCONTROLLib
         Friend Sub MustExist(ByVal file As String)
             If Not IO.File.Exists(file) Then Throw Fail(FileNotFound, "File not found: " & file)
         End Sub
+
+        ' The seconds of audio a recording holds, a started second counting whole: its data
+        ' chunk's size over its fmt chunk's byte rate.
+        Friend Function AudioSeconds(ByVal file As String) As Integer
+            Dim bytes() As Byte = IO.File.ReadAllBytes(file)
+            Dim byteRate As Integer, at As Integer = 12
+            Do While at + 8 <= bytes.Length
+                Dim size As Integer = BitConverter.ToInt32(bytes, at + 4)
+                Select Case System.Text.Encoding.ASCII.GetString(bytes, at, 4)
+                    Case "fmt " : byteRate = BitConverter.ToInt32(bytes, at + 16)
+                    Case "data" : If byteRate > 0 Then Return CInt(Math.Ceiling(Math.Min(size, bytes.Length - at - 8) / byteRate))
+                End Select
+                at += 8 + size + (size And 1)
+            Loop
+            Return 0
+        End Function
 
         ' An empty recording: a WAV header (PCM, 8000 Hz, mono, 16 bit) and no samples.
         Friend Sub WriteEmptyWave(ByVal file As String)
@@ -106,7 +121,7 @@ Namespace DPMCONTROLLib
         End Property
         Public ReadOnly Property DictationLength As Integer Implements IDPMFileInfo.DictationLength
             Get
-                Return Number(_values, "DictationLength")
+                Return Number(_values, "DictationLength", AudioSeconds(_file))
             End Get
         End Property
         Public ReadOnly Property FileType As Integer Implements IDPMFileInfo.FileType

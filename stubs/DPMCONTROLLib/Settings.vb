@@ -93,7 +93,7 @@ Namespace DPMCONTROLLib
         End Property
         Public Property RecordingMode As dpmCompressionMode Implements IDPMDeviceSettings.RecordingMode
             Get
-                Return CType(Number(Values, "RecordingMode"), dpmCompressionMode)
+                Return CType(Number(Values, "RecordingMode", dpmCompressionMode.dpmDss1Sp), dpmCompressionMode)
             End Get
             Set(ByVal value As dpmCompressionMode)
                 Values("RecordingMode") = CInt(value).ToString()
@@ -460,7 +460,7 @@ Namespace DPMCONTROLLib
 
         Public Property RecordingMode As dpmCompressionMode Implements IDPMRecordingProfile.RecordingMode
             Get
-                Return CType(Number(_values, _prefix & "RecordingMode"), dpmCompressionMode)
+                Return CType(Number(_values, _prefix & "RecordingMode", dpmCompressionMode.dpmDss1Sp), dpmCompressionMode)
             End Get
             Set(ByVal value As dpmCompressionMode)
                 _values(_prefix & "RecordingMode") = CInt(value).ToString()

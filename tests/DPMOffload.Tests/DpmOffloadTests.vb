@@ -106,7 +106,7 @@ Public Class DpmOffloadTests
             prog.AddRecording(prog.Folder, Program.Serial & "_Gone_0005.ds2", "DictationLength=0")
             File.WriteAllText(Path.Combine(prog.DataPath, "schrem.dat"), "2")
             Dim oldEmpty As String = prog.AddRecording(prog.Folder, "OLD.dss", "DictationLength=0")
-            Dim oldRecorded As String = prog.AddRecording(prog.Folder, "KEEP.dss", "DictationLength=5")
+            Dim oldRecorded As String = prog.AddRecording(prog.Folder, "KEEP.dss")
             File.SetLastWriteTime(oldEmpty, Date.Now.AddDays(-3))
             File.SetLastWriteTime(oldRecorded, Date.Now.AddDays(-3))
             prog.Start()

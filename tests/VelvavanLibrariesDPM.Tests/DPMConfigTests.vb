@@ -55,7 +55,7 @@ Public Class DPMConfigTests
             Dim messages As List(Of String) = Configure(
                 Sub(cfg)
                     Assert.True(Checked(cfg, "chkDeviceBeep"))
-                    Assert.Equal({"DSS QP", "DSS QP", "PCM mono", "DSS QP"}, {"cmbDictateRecFormat", "cmbSRRecFormat", "cmbMeetingRecFormat", "cmbPersonalRecFormat"}.Select(Function(c) Text(cfg, c)))
+                    Assert.Equal({"DSS SP", "DSS SP", "PCM mono", "DSS SP"}, {"cmbDictateRecFormat", "cmbSRRecFormat", "cmbMeetingRecFormat", "cmbPersonalRecFormat"}.Select(Function(c) Text(cfg, c)))
                     Assert.Equal("Author", Text(cfg, "cmbDisplayInfo1"))
                     Assert.True(Checked(cfg, "rbFilesWithAuthorName"))
                     Assert.Equal("ANNA", Text(cfg, "txtKeyword1Match"))
@@ -71,6 +71,9 @@ Public Class DPMConfigTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The recorder.ini gives no recording format: the recorder has its default one.
+    ''' </summary>
     <Fact>
     Public Sub OkSavesAChange_WhichTheRecorderHoldsAndTheDialogShowsAgain()
         Using rec As New Recorder("DeviceSettings.DeviceBeep=True")
@@ -78,14 +81,18 @@ Public Class DPMConfigTests
                 Sub(cfg)
                     Find(Of CheckBox)(cfg, "chkDeviceBeep").Checked = False
                     Find(Of ComboBox)(cfg, "cmbSmart1Record").SelectedIndex = 0
+                    Find(Of TabControl)(cfg, "TabControlMain").SelectedTab = Find(Of TabPage)(cfg, "tpKeywordOptions")
+                    Cell(cfg, "dgKeywordOptions", 2, 1).Value = True
+                    Assert.True(cfg.Visible)
                     Click(cfg, "btnOK")
                     Assert.False(cfg.Visible)
                 End Sub)
             Assert.Equal({"Settings updated on DPM Device"}, messages)
-            Assert.Equal({"False", "1"}, {rec.Setting("DeviceSettings.DeviceBeep"), rec.Setting("DeviceSettings.SmartButtonConfiguration.0.2")})
+            Assert.Equal({"False", "1", "True"}, {"DeviceBeep", "SmartButtonConfiguration.0.2", "KeywordMandatory.0"}.Select(Function(k) rec.Setting("DeviceSettings." & k)))
             Configure(Sub(cfg)
                           Assert.False(Checked(cfg, "chkDeviceBeep"))
                           Assert.Equal("Set index", Text(cfg, "cmbSmart1Record"))
+                          Assert.Equal(True, Cell(cfg, "dgKeywordOptions", 2, 1).Value)
                       End Sub)
         End Using
     End Sub

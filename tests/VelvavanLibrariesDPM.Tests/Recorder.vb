@@ -16,8 +16,8 @@ Public Class Recorder
     Public ReadOnly Folder As String = Path.Combine(Root, "recorder")
 
     ''' <summary>
-    ''' A DS 8000 (device type 28) with keyword options and security, every recording profile in
-    ''' QP format, and the extra recorder.ini lines given.
+    ''' A DS 8000 (device type 28) with keyword options and security, and the extra recorder.ini
+    ''' lines given.
     ''' </summary>
     Public Sub New(ByVal ParamArray lines() As String)
         Me.New(True, lines)
@@ -29,7 +29,7 @@ Public Class Recorder
         If registered Then File.WriteAllText(Path.Combine(DataPath, "License", Serial & ".dat"), Serial)
         File.WriteAllLines(Path.Combine(Folder, "recorder.ini"), New String() {"MACAddress=" & Serial, "DeviceType=28",
             "DeviceCapacilities.Security=True", "DeviceCapacilities.KeywordBarcodeScan=True", "DeviceCapacilities.KeywordVoiceCommand=True",
-            "DeviceCapacilities.KeywordMandatory=True"}.Concat(Enumerable.Range(0, 4).Select(Function(p) "DeviceSettings.RecordingProfile." & p & ".RecordingMode=3")).Concat(lines).ToArray())
+            "DeviceCapacilities.KeywordMandatory=True"}.Concat(lines).ToArray())
         Environment.SetEnvironmentVariable("DPM_RECORDER", Folder)
     End Sub
 
