@@ -148,8 +148,8 @@ namespace Velvavan.FusionVoice.Audio
 				{
 					throw new System.ApplicationException("Invalid WAV file (RIFF type is not WAVE):" + riffType );
 				}
-				// _xmlStart marks where the first XML chunk begins. If the file has none, it is
-				// the end of the file. The write methods cut the file at this point.
+				// _xmlStart marks where the XML chunks that end the file begin. If the file has
+				// none, it is the end of the file. The write methods cut the file at this point.
 				_xmlStart = (uint)br.BaseStream.Length;
 				UInt32 pos = 12;
 				while( pos < br.BaseStream.Length)
@@ -168,6 +168,7 @@ namespace Velvavan.FusionVoice.Audio
 							// 4 is therefore where the length field sits, and the writers patch it
 							// there.
 							_dataOffset = pos + 8;
+							_xmlStart = (uint)br.BaseStream.Length;
 								break;
 
 						case "FMT":
@@ -177,6 +178,7 @@ namespace Velvavan.FusionVoice.Audio
 							_avgBytesPerSecond = br.ReadUInt32();
 							_blockAlign = br.ReadUInt16();
 							_bitsPerSample = br.ReadUInt16();
+							_xmlStart = (uint)br.BaseStream.Length;
 								break;
 
 						case "DXML":
@@ -219,6 +221,9 @@ namespace Velvavan.FusionVoice.Audio
 								_xmlStart = pos;
 							_OXML = new UTF8Encoding(false).GetString(ReadChunkBytes(br, len));
                             break;
+						default:
+							_xmlStart = (uint)br.BaseStream.Length;
+							break;
 					}
 					// Each iteration seeks to pos again, so the partial reads inside the switch do
 					// not affect the walk.
@@ -249,8 +254,8 @@ namespace Velvavan.FusionVoice.Audio
 			}
 
 			BinaryWriter bw = AquireBinaryWriter();
-			// Everything from the first XML chunk onward is cut off. XML chunks that came before
-			// other chunks would take those chunks with them.
+			// Everything from the XML chunks that end the file onward is cut off. XML chunks that
+			// come before other chunks are left in place.
 			bw.BaseStream.SetLength( _xmlStart );
 			bw.BaseStream.Seek( 0, SeekOrigin.End );
 			// The data chunk is padded to an even length by raising its size field over the pad

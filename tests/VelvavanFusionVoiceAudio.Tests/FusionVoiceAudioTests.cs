@@ -102,6 +102,14 @@ namespace Velvavan.FusionVoice.Audio.Tests
             Assert.Equal("<i/>", again.IXML);
             Assert.Equal(Audio(601), again.GetDataChunk().Take(601));
             Assert.Equal(new FileInfo(path).Length - 8, BitConverter.ToInt32(File.ReadAllBytes(path), 4));
+
+            path = Riff("g.wav", "fmt ", Fmt(), "DXML", "<d>1</d>", "data", Audio(600));
+            reader = Read(path);
+            reader.DXML = "<d>two</d>";
+            reader.WriteXML();
+            again = Read(path);
+            Assert.Equal("<d>two</d>", again.DXML);
+            Assert.Equal(Audio(600), again.GetDataChunk());
         }
 
         [Fact]
