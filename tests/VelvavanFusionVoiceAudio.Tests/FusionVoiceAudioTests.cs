@@ -166,6 +166,11 @@ namespace Velvavan.FusionVoice.Audio.Tests
             file.RemoveChunk("DXML");
             Assert.Equal(new[] { "fmt ", "data" }, file.GetChunkNames());
             Assert.Null(file.ReadChunk("DXML"));
+            var bytes = File.ReadAllBytes(path);
+            File.WriteAllBytes(path, bytes.Take(bytes.Length - 1).ToArray());
+            Assert.Equal(new[] { "fmt ", "data" }, file.GetChunkNames());
+            Assert.Null(file.ReadChunk("DXML"));
+            Assert.Equal(0, file.GetChunkLength("DXML"));
             Assert.Throws<Exception>(() => WAVFile.CreateEmptyWAVFile(path));
         }
 

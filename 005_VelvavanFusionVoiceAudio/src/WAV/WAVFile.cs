@@ -66,7 +66,7 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     // A chunk with an odd length should be followed by a zero pad byte. A nonzero
                     // byte is taken as the start of the next chunk, so files written without
                     // padding still parse.
-                    if (chunksize % 2 == 1)
+                    if (r.BaseStream.Position < r.BaseStream.Length && chunksize % 2 == 1)
                     {
                         if (r.ReadByte() != 0)
                         {
@@ -131,7 +131,7 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     else
                     {
                         r.BaseStream.Seek(chunksize, SeekOrigin.Current);
-                        if (chunksize % 2 == 1)
+                        if (r.BaseStream.Position < r.BaseStream.Length && chunksize % 2 == 1)
                         {
                             if (r.ReadByte() != 0)
                             {
@@ -301,7 +301,7 @@ namespace Velvavan.FusionVoice.Audio.WAV
                     else
                     {
                         r.BaseStream.Seek(chunksize, SeekOrigin.Current);
-                        if (chunksize % 2 == 1)
+                        if (r.BaseStream.Position < r.BaseStream.Length && chunksize % 2 == 1)
                         {
                             if (r.ReadByte() != 0)
                             {
