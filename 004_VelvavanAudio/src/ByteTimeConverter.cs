@@ -20,8 +20,7 @@ namespace Velvavan.Audio
         {
             // The result is truncated toward zero, so 1.5 s at 8000 Hz and 16 bits gives 1.5 *
             // 16000 = 24000 bytes, and any fraction of a byte is dropped.
-            var bytes = (long)(time * ((samplesPerSecond) * 1.0 * bitsPerSample / 8));
-            return bytes;
+            return (long)(time * ((samplesPerSecond) * 1.0 * bitsPerSample / 8));
         }
 
         /// <summary>
@@ -37,8 +36,7 @@ namespace Velvavan.Audio
         {
             // A zero sample rate or bit depth makes the divisor zero, so the result is infinity or
             // NaN rather than an exception.
-            var time = bytes / (samplesPerSecond * 1.0 * bitsPerSample / 8);
-            return time;
+            return bytes / (samplesPerSecond * 1.0 * bitsPerSample / 8);
         }
     }
 }

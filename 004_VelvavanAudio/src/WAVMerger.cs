@@ -81,7 +81,7 @@ namespace Velvavan.Audio
                     tempFileName = Path.GetTempFileName();
                     var safeBytes = new byte[SAFEBYTESIZE];
 
-                    // 2.  Copy the endcap data (wavTarget.DataLength - insertPos) from wavTarget to a temp file.
+                    // 2.  Copy the endcap data (wavTarget.DataLength - insertOffset) from wavTarget to a temp file.
                     //
                     using (var tempStream = File.Open(tempFileName, FileMode.Open, FileAccess.Write))
                     {
@@ -103,7 +103,7 @@ namespace Velvavan.Audio
                     }
                 }
                 //
-                // 3.  Truncate the file at wavTarget.DataOffset + insertPos
+                // 3.  Truncate the file at wavTarget.DataOffset + insertOffset
                 //
                 stream.SetLength(wavTarget.DataOffset + insertOffset);
 
@@ -187,7 +187,7 @@ namespace Velvavan.Audio
             //
             // Validate all the sizes, throw good errors, don't blindly do file moves
             //
-            WAVReader wavInsert, wavTarget;
+            WAVReader wavOverlay, wavTarget;
             long overlayLength;
             var safeBytes = new byte[SAFEBYTESIZE];
 
@@ -204,20 +204,20 @@ namespace Velvavan.Audio
                 throw new ArgumentException("Insertion offset must be greater than zero");
             }
 
-            wavInsert = new WAVReader(overlayFileName);
-            wavInsert.Read();
+            wavOverlay = new WAVReader(overlayFileName);
+            wavOverlay.Read();
             wavTarget = new WAVReader(targetFileName);
             wavTarget.Read();
 
-            if (wavInsert.CompressionCode != wavTarget.CompressionCode)
+            if (wavOverlay.CompressionCode != wavTarget.CompressionCode)
             {
                 throw new ApplicationException("Compression codes must match to perform merge");
             }
-            if (wavInsert.BitsPerSample != wavTarget.BitsPerSample)
+            if (wavOverlay.BitsPerSample != wavTarget.BitsPerSample)
             {
                 throw new ApplicationException("Bits-per-sample must match to perform merge");
             }
-            if (wavInsert.SampleRate != wavTarget.SampleRate)
+            if (wavOverlay.SampleRate != wavTarget.SampleRate)
             {
                 throw new ApplicationException("Sample-rate must match to perform merge");
             }
@@ -233,13 +233,13 @@ namespace Velvavan.Audio
                 targetStream.Seek(wavTarget.DataOffset + overlayOffset, SeekOrigin.Begin); // beginning of insert offset
                 using (var overlayStream = File.Open(overlayFileName, FileMode.Open, FileAccess.Read))
                 {
-                    overlayStream.Seek(wavInsert.DataOffset, SeekOrigin.Begin);		// seek past the wav header
-                    for (int i = 0; i < wavInsert.DataLength; i += SAFEBYTESIZE)
+                    overlayStream.Seek(wavOverlay.DataOffset, SeekOrigin.Begin);		// seek past the wav header
+                    for (int i = 0; i < wavOverlay.DataLength; i += SAFEBYTESIZE)
                     {
-                        if ((wavInsert.DataLength - i) < SAFEBYTESIZE)
+                        if ((wavOverlay.DataLength - i) < SAFEBYTESIZE)
                         {
-                            overlayStream.Read(safeBytes, 0, (int)(wavInsert.DataLength - i));
-                            targetStream.Write(safeBytes, 0, (int)(wavInsert.DataLength - i));
+                            overlayStream.Read(safeBytes, 0, (int)(wavOverlay.DataLength - i));
+                            targetStream.Write(safeBytes, 0, (int)(wavOverlay.DataLength - i));
                         }
                         else
                         {
@@ -250,19 +250,19 @@ namespace Velvavan.Audio
                 }
                 // Headers are rewritten only when the overlay ran past the old data end; otherwise
                 // the sizes are unchanged.
-                if (wavTarget.DataLength < wavInsert.DataLength + overlayOffset)
+                if (wavTarget.DataLength < wavOverlay.DataLength + overlayOffset)
                 {
                     targetStream.Seek(4, SeekOrigin.Begin);
                     targetStream.Write(BitConverter.GetBytes((int)(targetStream.Length - 8)), 0, 4);		// fix RIFF chunk size
 
                     targetStream.Seek(wavTarget.DataOffset - 4, SeekOrigin.Begin);  // back up 4 bytes from the beginning of data
                     // New data size is the overlay end, e.g. offset 800 plus 500 bytes gives 1300.
-                    targetStream.Write(BitConverter.GetBytes((overlayOffset + wavInsert.DataLength)), 0, 4);   // fix data chunk size
+                    targetStream.Write(BitConverter.GetBytes((overlayOffset + wavOverlay.DataLength)), 0, 4);   // fix data chunk size
                 }
                 targetStream.Flush();
             }
 
-            overlayLength = wavInsert.DataLength;
+            overlayLength = wavOverlay.DataLength;
             if (deleteOverlayFile && File.Exists(overlayFileName))
             {
                 File.Delete(overlayFileName);

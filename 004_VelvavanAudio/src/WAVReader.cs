@@ -49,7 +49,7 @@ namespace Velvavan.Audio
 				switch (chunkId.ToUpper().Trim())
 				{
 					case "FMT":
-						this.CompressionCode = (ushort)reader.ReadInt16();
+						this.CompressionCode = reader.ReadUInt16();
 						this.ChannelCount = reader.ReadUInt16();
 						this.SampleRate = reader.ReadUInt32();
 						this.AvgBytesPerSecond = reader.ReadUInt32();

@@ -54,20 +54,20 @@ namespace Velvavan.Audio
 				if ((overlay == true) && ((insertOffset + wavInsertReader.DataLength) > wavReader.DataLength))
 				{
 					var lengthIncrease = (insertOffset + wavInsertReader.DataLength) - wavReader.DataLength;
-					var number = Math.Max(
+					var trailingBytes = Math.Max(
 						stream.Length - (wavReader.DataOffset + wavReader.DataLength),
 						0);
-					var restOfFileData = new byte[number];
+					var restOfFileData = new byte[trailingBytes];
 					// The new data length is the insert end, e.g. data 1000, offset 800, insert
 					// 500 gives 1300.
 					result = wavReader.DataLength + lengthIncrease;
 					stream.SetLength(stream.Length + lengthIncrease);
-					if (number > 0)
+					if (trailingBytes > 0)
 					{
 						stream.Seek(wavReader.DataOffset + wavReader.DataLength, SeekOrigin.Begin);
-						stream.Read(restOfFileData, 0, (int)number);
-						stream.Seek((stream.Length) - number, SeekOrigin.Begin);
-						stream.Write(restOfFileData, 0, (int)number);
+						stream.Read(restOfFileData, 0, (int)trailingBytes);
+						stream.Seek((stream.Length) - trailingBytes, SeekOrigin.Begin);
+						stream.Write(restOfFileData, 0, (int)trailingBytes);
 					}
 				}
 				else if (overlay == false)
@@ -105,15 +105,15 @@ namespace Velvavan.Audio
 
 				using (var insertStream = fileInfoInsert.Open(FileMode.Open, FileAccess.Read))
 				{
-					for (var dataLength = 0L;
-							dataLength < wavInsertReader.DataLength;
-							dataLength += BUFFERSIZE)
+					for (var copied = 0L;
+							copied < wavInsertReader.DataLength;
+							copied += BUFFERSIZE)
 					{
 						// The inserted audio is copied chunk by chunk from its data chunk into the
 						// gap (insert) or over existing audio (overlay).
-						var offsetTo = wavReader.DataOffset + insertOffset + dataLength;
-						var offsetFrom = wavInsertReader.DataOffset + dataLength;
-						var bytesToRead = (dataLength + BUFFERSIZE) > wavInsertReader.DataLength	? wavInsertReader.DataLength - dataLength
+						var offsetTo = wavReader.DataOffset + insertOffset + copied;
+						var offsetFrom = wavInsertReader.DataOffset + copied;
+						var bytesToRead = (copied + BUFFERSIZE) > wavInsertReader.DataLength	? wavInsertReader.DataLength - copied
 																										: BUFFERSIZE;
 						insertStream.Seek(offsetFrom, SeekOrigin.Begin);
 						insertStream.Read(buffer, 0, (int)bytesToRead);

@@ -172,7 +172,7 @@ namespace Velvavan.FusionVoice.Audio
 								break;
 
 						case "FMT":
-							_compressionCode = (ushort)br.ReadInt16();
+							_compressionCode = br.ReadUInt16();
 							_channelCount = br.ReadUInt16();
 							_sampleRate = br.ReadUInt32();
 							_avgBytesPerSecond = br.ReadUInt32();
