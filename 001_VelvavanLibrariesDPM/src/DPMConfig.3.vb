@@ -55,8 +55,8 @@ Partial Public Class DPMConfig
                         dpmSettings.LowerArea = dpmLowerArea.dpmLowerArea_Guide
                         dpmSettings.TotalTimeType = dpmTotalTimeType.dpmTotalTimeType_TotalTime
                         dpmSettings.DateTimeFormat = dpmDateTimeFormat.dpmDateTimeFormat_MM_DD_YY_HH_MM_SS
-                        dpmSettings.DownloadMode = 0
-                        dpmSettings.DownloadFilter = 0
+                        dpmSettings.DownloadMode = DownloadMode.AfterConnecting
+                        dpmSettings.DownloadFilter = DownloadFilter.All
                         dpmSettings.DeleteFilesAfterDownload = True
                         dpmSettings.CueReviewSound = False
                         dpmSettings.SliderJumpBackTime = 0
@@ -64,8 +64,8 @@ Partial Public Class DPMConfig
                         ' this clears every usage name and its content entries.
                         For keywordIndex As Integer = 0 To keywordDataTable.Columns.Count - 1
                             dpmSettings.KeywordUsageString(keywordIndex) = String.Empty
-                            For keywordContent As Integer = 0 To dpmSettings.KeywordContentCount - 1
-                                dpmSettings.KeywordContentString(keywordIndex, keywordContent) = String.Empty
+                            For contentIndex As Integer = 0 To dpmSettings.KeywordContentCount - 1
+                                dpmSettings.KeywordContentString(keywordIndex, contentIndex) = String.Empty
                             Next
                         Next
 
@@ -422,7 +422,7 @@ Partial Public Class DPMConfig
         If rbClassicDSS.Checked Then
             ' Classic DSS forces the "DSS" entry, and if the list has no such entry the
             ' selection is cleared.
-            cmbRecFormat.SelectedItem = cmbRecFormat.Items.Cast(Of Object)().Where(Function(x) x IsNot Nothing AndAlso x.ToString = "DSS").Select(Function(x) x).FirstOrDefault()
+            cmbRecFormat.SelectedItem = cmbRecFormat.Items.Cast(Of Object)().Where(Function(x) x IsNot Nothing AndAlso x.ToString = "DSS").FirstOrDefault()
         End If
         ' Encryption needs both DSS Pro mode and a device that supports encryption.
         gbDSSEncryption.Enabled = Not rbClassicDSS.Checked AndAlso dpmCapabilities.Encryption
@@ -529,19 +529,19 @@ Partial Public Class DPMConfig
     Private Sub textbox_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtPrefix.TextChanged,
                                                                                           txtKeyword1Match.TextChanged
         ' This handler serves both text boxes, so the caret position is read from the sender.
-        Dim ss As Integer = sender.SelectionStart
-        If sender.Text.Length > 0 AndAlso ss > 0 Then
+        Dim caretPosition As Integer = sender.SelectionStart
+        If sender.Text.Length > 0 AndAlso caretPosition > 0 Then
             ' If the character just before the caret is invalid it will be stripped, so the
             ' caret moves back one place; for example, in a four character text with the caret
             ' at 4 and an invalid last character, the caret goes back to 3.
-            If Not ValidateInput(sender.Text.Substring(ss - 1, 1)) Then
-                ss -= 1
+            If Not ValidateInput(sender.Text.Substring(caretPosition - 1, 1)) Then
+                caretPosition -= 1
             End If
         End If
 
         sender.Text = StripInvalidCharacter(sender.Text)
         ' The caret position is capped at the stripped text's length, because stripping can
         ' make the text shorter than the saved position.
-        sender.SelectionStart = If(ss > sender.Text.Length, sender.Text.Length, ss)
+        sender.SelectionStart = If(caretPosition > sender.Text.Length, sender.Text.Length, caretPosition)
     End Sub
 End Class

@@ -138,24 +138,24 @@ Partial Public Class DPMConfig
             Me.cmbBacklight.SelectedIndex = CInt(Me.dpmSettings.Backlight)
         End If
 
-        ' DateTimeFormat 0 checks the box and every other value clears it.
-        Me.chkTimeFormat.Checked = CBool(Me.dpmSettings.DateTimeFormat = 0)
+        ' DateTimeFormat 24H checks the box and every other value clears it.
+        Me.chkTimeFormat.Checked = Me.dpmSettings.DateTimeFormat = dpmDateTimeFormat.DPM_DATETIMEFORMAT_24H
 
         Select Case Me.dpmSettings.DownloadMode
-            Case 0
+            Case DownloadMode.AfterConnecting
                 Me.rbAfterConnecting.Checked = True
-            Case 1
+            Case DownloadMode.DLVC
                 Me.rbAfterPressingDL.Checked = True
         End Select
 
         Select Case Me.dpmSettings.DownloadFilter
-            Case 0
+            Case DownloadFilter.All
                 Me.rbAllFiles.Checked = True
-            Case 1
+            Case DownloadFilter.EOL
                 Me.rbEOLfiles.Checked = True
-            Case 2
+            Case DownloadFilter.Selected
                 Me.rbFileSelection.Checked = True
-            Case 3
+            Case DownloadFilter.Keyword1
                 Me.rbFilesWithAuthorName.Checked = True
         End Select
 
@@ -174,26 +174,26 @@ Partial Public Class DPMConfig
         ' Each column of keywordDataTable is one keyword. Row 0 holds its name and row n + 1 holds
         ' its content n, so the table needs one column per keyword and KeywordContentCount + 1
         ' rows; a shorter table makes Rows(...) throw.
-        For keyCount = 0 To Me.keywordDataTable.Columns.Count - 1
+        For keywordIndex = 0 To Me.keywordDataTable.Columns.Count - 1
 
             'Keywords
-            Me.keywordDataTable.Rows(0)(keyCount) = Me.dpmSettings.KeywordUsageString(keyCount).Trim()
+            Me.keywordDataTable.Rows(0)(keywordIndex) = Me.dpmSettings.KeywordUsageString(keywordIndex).Trim()
 
             'Keyword Options
             If Me.gbKeywordOptions.Enabled = True Then
                 ' Column 0 of keywordOptionsDataTable is never written here, so keyword n lands in
                 ' column n + 1. Rows 0, 1 and 2 hold barcode scan, voice command and mandatory, in
                 ' that order.
-                Me.keywordOptionsDataTable.Rows(0).Item(keyCount + 1) = Me.dpmSettings.KeywordBarcodeScan(keyCount)
-                Me.keywordOptionsDataTable.Rows(1).Item(keyCount + 1) = Me.dpmSettings.KeywordVoiceCommand(keyCount)
-                Me.keywordOptionsDataTable.Rows(2).Item(keyCount + 1) = Me.dpmSettings.KeywordMandatory(keyCount)
+                Me.keywordOptionsDataTable.Rows(0).Item(keywordIndex + 1) = Me.dpmSettings.KeywordBarcodeScan(keywordIndex)
+                Me.keywordOptionsDataTable.Rows(1).Item(keywordIndex + 1) = Me.dpmSettings.KeywordVoiceCommand(keywordIndex)
+                Me.keywordOptionsDataTable.Rows(2).Item(keywordIndex + 1) = Me.dpmSettings.KeywordMandatory(keywordIndex)
             End If
 
             'KeywordContents
-            For contentCount = 0 To Me.dpmSettings.KeywordContentCount - 1
+            For contentIndex = 0 To Me.dpmSettings.KeywordContentCount - 1
                 ' KeywordContentCount takes no keyword index, so every keyword gets the same
                 ' number of content rows.
-                Me.keywordDataTable.Rows(contentCount + 1)(keyCount) = Me.dpmSettings.KeywordContentString(keyCount, contentCount).Trim()
+                Me.keywordDataTable.Rows(contentIndex + 1)(keywordIndex) = Me.dpmSettings.KeywordContentString(keywordIndex, contentIndex).Trim()
             Next
         Next
 

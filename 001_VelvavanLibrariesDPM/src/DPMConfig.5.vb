@@ -148,18 +148,17 @@ Partial Public Class DPMConfig
             dpmSettings.Appearance = If(rbStandardDisplay.Checked, dpmAppearance.DPM_DISPLAY_STANDARD, dpmAppearance.DPM_DISPLAY_INVERTED)
             dpmSettings.DateTimeFormat = If(chkTimeFormat.Checked, dpmDateTimeFormat.DPM_DATETIMEFORMAT_24H, dpmDateTimeFormat.DPM_DATETIMEFORMAT_12H)
 
-            ' 0 means download after connecting; any other choice gives 1.
-            dpmSettings.DownloadMode = If(rbAfterConnecting.Checked, 0, 1)
-            ' Filter codes: 1 for EOL files, 2 for file selection, 3 for files with the author
-            ' name, and 0 when none of these is checked.
+            ' Any choice but download after connecting gives DLVC.
+            dpmSettings.DownloadMode = If(rbAfterConnecting.Checked, DownloadMode.AfterConnecting, DownloadMode.DLVC)
+            ' All files when none of the other filters is checked.
             If rbEOLfiles.Checked Then
-                dpmSettings.DownloadFilter = 1
+                dpmSettings.DownloadFilter = DownloadFilter.EOL
             ElseIf rbFileSelection.Checked Then
-                dpmSettings.DownloadFilter = 2
+                dpmSettings.DownloadFilter = DownloadFilter.Selected
             ElseIf rbFilesWithAuthorName.Checked Then
-                dpmSettings.DownloadFilter = 3
+                dpmSettings.DownloadFilter = DownloadFilter.Keyword1
             Else
-                dpmSettings.DownloadFilter = 0
+                dpmSettings.DownloadFilter = DownloadFilter.All
             End If
 
             dpmSettings.Keyword1String = txtKeyword1Match.Text
@@ -416,7 +415,7 @@ Partial Public Class DPMConfig
             ' The match is by Value, not by reference, so the instance returned comes from
             ' cmb.Items itself. selectedItem is the device value itself. If nothing matches, or an
             ' item is not a ComboboxItem, the result is Nothing.
-            Return CType(cmb.Items.Cast(Of Object)().Where(Function(item) CType(item, ComboboxItem).Value = selectedItem).Select(Function(item) item).FirstOrDefault(), ComboboxItem)
+            Return CType(cmb.Items.Cast(Of Object)().Where(Function(item) CType(item, ComboboxItem).Value = selectedItem).FirstOrDefault(), ComboboxItem)
         Catch ex As Exception
         End Try
         Return Nothing

@@ -17,7 +17,7 @@ Partial Public Class DPMConfig
         is8000Series = False
 
         Dim tabAdvancedRemoved As Boolean = False
-        Dim recordingProfilesNotSet As Boolean = False
+        Dim noLowerArea As Boolean = False
         Dim noSecurity As Boolean = False
 
 
@@ -27,7 +27,7 @@ Partial Public Class DPMConfig
                 Me.rbClassicDSS.Checked = True
                 gbDSSmode.Enabled = False
                 chkNoiseReduction.Enabled = False
-                recordingProfilesNotSet = True
+                noLowerArea = True
                 gbRecordingTime.Visible = True
                 gbRecordingTime.Enabled = True
 
@@ -57,7 +57,7 @@ Partial Public Class DPMConfig
                 gbRecordingTime.Enabled = True
                 gbRecordingTime.Enabled = False
 
-                recordingProfilesNotSet = True
+                noLowerArea = True
                 tabAdvancedRemoved = True
                 noSecurity = True
             Case DPMCONTROLLib.dpmDeviceType.dpmPocketDictLight, DPMCONTROLLib.dpmDeviceType.dpmPocketDictLightST
@@ -66,7 +66,7 @@ Partial Public Class DPMConfig
             ' These three types are matched by numeric value and share one layout. Only 28 also
             ' gets the barcode smart-button entries.
             Case CType(26, DPMCONTROLLib.dpmDeviceType), CType(27, DPMCONTROLLib.dpmDeviceType), CType(28, DPMCONTROLLib.dpmDeviceType)
-                Dim displayInfoModeItemsForAllRecFormats() As Object = {New ComboboxItem("DSS SP", DPMCONTROLLib.dpmCompressionMode.dpmDss1Sp), New ComboboxItem("DSS QP", DPMCONTROLLib.dpmCompressionMode.dpmDs2Qp), New ComboboxItem("PCM stereo", DPMCONTROLLib.dpmCompressionMode.dpmPcmStereo), New ComboboxItem("PCM mono", DPMCONTROLLib.dpmCompressionMode.dpmPcmMono), New ComboboxItem("MP3 Stereo", DPMCONTROLLib.dpmCompressionMode.dpmMp3Stereo)}
+                Dim recordingFormatItems() As Object = {New ComboboxItem("DSS SP", DPMCONTROLLib.dpmCompressionMode.dpmDss1Sp), New ComboboxItem("DSS QP", DPMCONTROLLib.dpmCompressionMode.dpmDs2Qp), New ComboboxItem("PCM stereo", DPMCONTROLLib.dpmCompressionMode.dpmPcmStereo), New ComboboxItem("PCM mono", DPMCONTROLLib.dpmCompressionMode.dpmPcmMono), New ComboboxItem("MP3 Stereo", DPMCONTROLLib.dpmCompressionMode.dpmMp3Stereo)}
 
                 Dim displayAreaItems() As Object = {New ComboboxItem("Off", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayOff), New ComboboxItem("Author", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayAuthor), New ComboboxItem("Work type", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayWorkType), New ComboboxItem("Comment", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayComment), New ComboboxItem("Delivery", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayDelivery), New ComboboxItem("Barcode", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayBarcode), New ComboboxItem("Current date & time", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayCurrentDateTime), New ComboboxItem("Creation date & time of dictation file", DPMCONTROLLib.dpmDisplayAreaString.dpmDisplayCreationDateTime)}
 
@@ -74,10 +74,10 @@ Partial Public Class DPMConfig
                 cmbSRRecFormat.Items.Clear()
                 cmbMeetingRecFormat.Items.Clear()
                 cmbPersonalRecFormat.Items.Clear()
-                cmbDictateRecFormat.Items.AddRange(displayInfoModeItemsForAllRecFormats)
-                cmbSRRecFormat.Items.AddRange(displayInfoModeItemsForAllRecFormats)
-                cmbMeetingRecFormat.Items.AddRange(displayInfoModeItemsForAllRecFormats)
-                cmbPersonalRecFormat.Items.AddRange(displayInfoModeItemsForAllRecFormats)
+                cmbDictateRecFormat.Items.AddRange(recordingFormatItems)
+                cmbSRRecFormat.Items.AddRange(recordingFormatItems)
+                cmbMeetingRecFormat.Items.AddRange(recordingFormatItems)
+                cmbPersonalRecFormat.Items.AddRange(recordingFormatItems)
 
                 cmbDisplayInfo1.Items.Clear()
                 cmbDisplayInfo2.Items.Clear()
@@ -133,7 +133,7 @@ Partial Public Class DPMConfig
                 Me.btnReset.Visible = True
                 'Change the appearance title
                 rbStandardDisplay.Text = "Classic display"
-                recordingProfilesNotSet = True
+                noLowerArea = True
 
                 pbRequirePinAt.Visible = False
                 pbJumpBack.Visible = False
@@ -184,7 +184,7 @@ Partial Public Class DPMConfig
             Me.numInactivityPeriod.Enabled = False
         End If
 
-        If recordingProfilesNotSet Then
+        If noLowerArea Then
             gbLowerArea.Visible = False
             gbLowerArea.Enabled = False
             pbLowerAreaToolTip.Visible = False
@@ -289,7 +289,7 @@ Partial Public Class DPMConfig
         ' Row 2 must exist, because the guard above only covers an empty grid. Every cell in that
         ' row except the rule option column is cast to a checkbox cell. Running last, this pass
         ' can only re-enable cells and never locks one.
-        For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows(2).Cells.OfType(Of Object)().Where(Function(item) (CType(item, DataGridViewCell)).ColumnIndex <> colDescription.Index).Select(Function(item) DirectCast(item, DataGridViewCheckBoxCell))
+        For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows(2).Cells.OfType(Of DataGridViewCell)().Where(Function(item) item.ColumnIndex <> colDescription.Index).Select(Function(item) DirectCast(item, DataGridViewCheckBoxCell))
             If dgKeywordOptions.Rows(0).Cells(cell.ColumnIndex).Value = False AndAlso dgKeywordOptions.Rows(1).Cells(cell.ColumnIndex).Value = False Then
                 SetCellEnabled(cell, True)
             End If

@@ -27,7 +27,7 @@ Namespace DPMCONTROLLib
         dpmAudioFormatWav = 0
     End Enum
 
-    ' The values of IDPMDeviceSettings.DownloadFilter (DPMConfig.4/5 write the literals 0..3).
+    ' The values of IDPMDeviceSettings.DownloadFilter (DPMConfig writes its own DownloadFilter, of the same values).
     Public Enum dpmDownloadFilter
         dpmDownloadFilterAll = 0
         dpmDownloadFilterEOL = 1
@@ -335,7 +335,7 @@ Namespace DPMCONTROLLib
         Property DateTimeFormat As dpmDateTimeFormat
         Property KeywordDisplayAreaStrings(ByVal area As Integer) As dpmDisplayAreaString
         Property Backlight As dpmBacklight
-        ' Integer, not the enums: DPMConfig.4 (Option Strict On) compares them with literals.
+        ' Integer, not the enums: DPMConfig (Option Strict On) compares them with its own enums.
         Property DownloadMode As Integer
         Property DownloadFilter As Integer
         Property Keyword1String As String
