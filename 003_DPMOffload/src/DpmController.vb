@@ -19,13 +19,13 @@ Public Class DpmController
     End Sub
 
     Private Sub dpmCtrl_DPMEventDeviceConnected(ByVal deviceId As Integer) Handles dpmCtrl.DPMEventDeviceConnected
-        _maxPasswordAttempts = False
+        _maxPasswordAttemptsReached = False
     End Sub
 
     Private Sub dpmCtrl_DPMEventDeviceDisconnected(ByVal deviceId As Integer) Handles dpmCtrl.DPMEventDeviceDisconnected
         Try
             Logging.Write("Connection Terminated - ID = " & deviceId.ToString())
-            _maxPasswordAttempts = False
+            _maxPasswordAttemptsReached = False
             dpmDevice = Nothing
             Globals.appParentForm.lblStatus.Text = "Connection Terminated - ID = " & deviceId.ToString()
             Logging.Write("[DPM] Device Disconnected.")
@@ -67,7 +67,7 @@ Public Class DpmController
             If Globals.isSynchTime Then dpmDevice.SynchronizeDateTime()
 
             ' Download files
-            If CType(dpmDevice.DeviceSettings.DownloadMode, DownloadMode) = DownloadMode.AfterConnecting Then DownloadFiles()
+            If dpmDevice.DeviceSettings.DownloadMode = DownloadMode.AfterConnecting Then DownloadFiles()
         Catch ex As System.Runtime.InteropServices.COMException
             ShowMessage("Device Ready Error: " & EventErrorText(ex.ErrorCode), My.Application.Info.Title, messageType.Critical)
             Logging.Write("Device Ready Error: " & EventErrorText(ex.ErrorCode))
@@ -106,7 +106,7 @@ Public Class DpmController
 
     Private dpmDevice As IDPMDevice = Nothing
     Private _ignoreNextReadyEvent As Boolean
-    Private _maxPasswordAttempts As Boolean
+    Private _maxPasswordAttemptsReached As Boolean
     Private _passcode As String = String.Empty
 
 #End Region
@@ -172,7 +172,7 @@ Public Class DpmController
 
     Public Sub DownloadFiles()
         If dpmDevice Is Nothing Then Return
-        If _maxPasswordAttempts Then Exit Sub
+        If _maxPasswordAttemptsReached Then Exit Sub
         If _downloadInProgress Then Exit Sub
         If String.IsNullOrEmpty(Globals.DpmPath) Then Exit Sub
 
@@ -505,7 +505,7 @@ Public Class DpmController
         Next
 
         '' Set max password attempt flag
-        _maxPasswordAttempts = True
+        _maxPasswordAttemptsReached = True
         ShowMessage("Maximum password attempts has been reached.", "DPM Control Decrypt", messageType.Critical)
     End Sub
 

@@ -73,7 +73,7 @@ Public Class Logger
             End Using
 
 
-        Catch _ddex As Exception
+        Catch ex As Exception
         End Try
     End Sub
 
