@@ -919,13 +919,13 @@ Public Class ClassicSystemInformation
         ' equals &HFA, neither field is written and no error is raised. Any other value writes
         ' BackSkipInterval and ignores setRewMode. GetVoicePlaybackInfo reads both fields
         ' regardless, so a Get followed by a Set can carry values that are never written back.
-        If supportInfo.backSkipSetting = &HFAFAUS Then
+        If supportInfo.backSkipSetting = PlaybackSupportInfo.skipSettingIndex Then
             Try
                 voicePlaybackInfoInterface.RewMode = CByte(voicePlayback.setRewMode)
             Catch ex As Exception
                 isError = True
             End Try
-        ElseIf supportInfo.backSkipSetting <> &HFAUS Then
+        ElseIf supportInfo.backSkipSetting <> PlaybackSupportInfo.skipSettingUnSupport Then
             Try
                 voicePlaybackInfoInterface.BackSkipInterval = voicePlayback.backSkipInterval
             Catch ex As Exception
@@ -937,13 +937,13 @@ Public Class ClassicSystemInformation
         ' Same three-way rule as the back-skip branch above. &HFAFA writes only
         ' SkipIntervalMode. &HFA writes neither field. Any other value writes only
         ' ForwardSkipInterval.
-        If supportInfo.forwardSkipSetting = &HFAFAUS Then
+        If supportInfo.forwardSkipSetting = PlaybackSupportInfo.skipSettingIndex Then
             Try
                 voicePlaybackInfoInterface.SkipIntervalMode = CByte(voicePlayback.skipIntervalMode)
             Catch ex As Exception
                 isError = True
             End Try
-        ElseIf supportInfo.forwardSkipSetting <> &HFAUS Then
+        ElseIf supportInfo.forwardSkipSetting <> PlaybackSupportInfo.skipSettingUnSupport Then
             Try
                 voicePlaybackInfoInterface.ForwardSkipInterval = voicePlayback.forwardSkipInterval
             Catch ex As Exception

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Button functions are below 32. Foot switch functions run from 32 (FootSWRevButton) in the order
-''' of the foot pedal list; the hands-free defaults use 32 to 37 as raw numbers.
+''' of the foot pedal list.
 ''' </summary>
 Public Enum FunctionID As Integer
     Disable = 0

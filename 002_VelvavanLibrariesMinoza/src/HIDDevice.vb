@@ -417,7 +417,7 @@ Public Class HIDDevice
 					' It blocks this COM callback until every handler has finished, and a
 					' handler's exception comes back through Invoke and is swallowed by the
 					' Catch below.
-					DirectCast(invokeControl, Control).Invoke(New DelegateButtonEventNotificationBridge(AddressOf RaiseButtonNotify), buttonArgs)
+					invokeControl.Invoke(New DelegateButtonEventNotificationBridge(AddressOf RaiseButtonNotify), buttonArgs)
 				End If
 			Catch ex As Exception
 			End Try

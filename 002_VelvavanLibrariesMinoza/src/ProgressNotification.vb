@@ -92,7 +92,7 @@ Public Class ProgressNotification
         ' Works out the percentage. For example, 512 of 2048 bytes gives 0.25, so Notify is 25. A
         ' totalFileSize of 0 makes the ratio NaN or infinite, and CInt then throws
         ' OverflowException.
-        tmpNotify = CType(totalBytesTransferred / totalFileSize, Double)
+        tmpNotify = totalBytesTransferred / totalFileSize
         Notify = CInt(tmpNotify * 100)
         ' The end flag is set only when the bytes transferred equal the total exactly.
         If tmpNotify = 1 Then

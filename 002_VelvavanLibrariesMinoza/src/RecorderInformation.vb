@@ -290,11 +290,10 @@ Public Class RecorderInformation
         playbackInfo.alarmScheduleSetting = Me.playbackSupportInfoInterface.AlaramScheduleSetting
         playbackInfo.alarmPattern = Me.playbackSupportInfoInterface.AlarmPattern
         playbackInfo.supportAlarmSound = Me.playbackSupportInfoInterface.AlarmSound
-        Dim ix As Integer = 0
         Dim c As Integer
         ' The list is created with eight entries, so exactly indices 0 to 7 are requested from the
         ' SDK.
-        For c = ix To playbackInfo.PlayOptionArbiterList.Length - 1
+        For c = 0 To playbackInfo.PlayOptionArbiterList.Length - 1
             Dim pa As PlayOptionArbiter = Me.playbackSupportInfoInterface.PlayOptionArbiterInfo(CType(c, System.UInt32))
             playbackInfo.PlayOptionArbiterList(c) = pa
         Next

@@ -437,7 +437,7 @@ Public Class SystemInformationSinceVer3
     '
     '----------------------------------------------------------------------------------------''
     Public Function SetBasicGeneralSetting(ByVal basicGeneral As BasicGeneralSetting) As ResultCode
-        Dim flagEvent As Boolean = False
+        Dim flagSuccess As Boolean = False
 
         If basicGeneral Is Nothing Then
             Return ResultCode.ErrorArgumentIsNull
@@ -449,9 +449,9 @@ Public Class SystemInformationSinceVer3
 
         '---------- 設定 ----------
 
-        flagEvent = SetBasicGeneralSettingData(basicGeneral)
+        flagSuccess = SetBasicGeneralSettingData(basicGeneral)
         ' If any field failed, the method returns here, before Flush and before either event.
-        If flagEvent = False Then
+        If flagSuccess = False Then
             Return ResultCode.ErrorSetAnyData
         End If
 
@@ -1374,11 +1374,11 @@ Public Class SystemInformationSinceVer3
             advancedGeneral.version = advancedGeneralSettingInterface.Version
 
             '----- Beep
-            If (advancedGeneralSettingInterface.BeepEventTypeSetting = 64250) Then
+            If (advancedGeneralSettingInterface.BeepEventTypeSetting = ODIDevice.ODI_UNSUPPORT_USHORT_VALUE) Then
                 ' The device value 64250 is presented to callers as 250, and
                 ' SetAdvancedGeneralSettingData maps 250 back to 64250. Both directions have
                 ' to stay in step. Every other value passes through unchanged.
-                advancedGeneral.beepEventTypeSetting = 250
+                advancedGeneral.beepEventTypeSetting = BeepEventType.UnSupport
             Else
                 advancedGeneral.beepEventTypeSetting = advancedGeneralSettingInterface.BeepEventTypeSetting
             End If
@@ -1485,10 +1485,10 @@ Public Class SystemInformationSinceVer3
 
         '----- Beep
         Try
-            If advancedGeneral.beepEventTypeSetting = 250 Then
+            If advancedGeneral.beepEventTypeSetting = BeepEventType.UnSupport Then
                 ' Reverse of the mapping in GetAdvancedGeneralSetting. A caller value of 250
                 ' is written as 64250, and everything else is written as it is.
-                advancedGeneralSettingInterface.BeepEventTypeSetting = 64250
+                advancedGeneralSettingInterface.BeepEventTypeSetting = ODIDevice.ODI_UNSUPPORT_USHORT_VALUE
             Else
                 advancedGeneralSettingInterface.BeepEventTypeSetting = advancedGeneral.beepEventTypeSetting
             End If
@@ -2774,7 +2774,7 @@ Public Class SystemInformationSinceVer3
                 If (sJIS.Length > WORKTYPE_NAME_MAX_LEN) Then
                     error_Flg = True
                 Else
-                    worktypeListInterface.WorkTypeName(i) = workTypeInfo.workTypeNameList(i).ToString
+                    worktypeListInterface.WorkTypeName(i) = workTypeInfo.workTypeNameList(i)
                 End If
                 i = CUShort(i + 1)
             End While
@@ -2872,12 +2872,12 @@ Public Class SystemInformationSinceVer3
                 ' still written. Arrays shorter than ten make the indexing below throw. That
                 ' ends the loop for this work type and sets the flag, and the items already
                 ' written for it stay written.
-                If (optionItemdata.labelList.Length > 10) _
-         OrElse (optionItemdata.inputList.Length > 10) _
-         OrElse (optionItemdata.inputButtonDefaultList.Length > 10) _
-         OrElse (optionItemdata.barcordStartDigitsList.Length > 10) _
-         OrElse (optionItemdata.barcordStopDigitsList.Length > 10) _
-         OrElse (optionItemdata.defaultList.Length > 10) Then
+                If (optionItemdata.labelList.Length > WORKTYPE_LIST_OPTIONITEM_COUNT) _
+         OrElse (optionItemdata.inputList.Length > WORKTYPE_LIST_OPTIONITEM_COUNT) _
+         OrElse (optionItemdata.inputButtonDefaultList.Length > WORKTYPE_LIST_OPTIONITEM_COUNT) _
+         OrElse (optionItemdata.barcordStartDigitsList.Length > WORKTYPE_LIST_OPTIONITEM_COUNT) _
+         OrElse (optionItemdata.barcordStopDigitsList.Length > WORKTYPE_LIST_OPTIONITEM_COUNT) _
+         OrElse (optionItemdata.defaultList.Length > WORKTYPE_LIST_OPTIONITEM_COUNT) Then
                     error_Flg = True
                 End If
 

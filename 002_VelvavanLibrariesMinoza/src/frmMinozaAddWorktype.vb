@@ -33,7 +33,7 @@ Public Class frmMinozaAddWorktype
     Private Sub frmMinozaAddWorktype_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         'disable the add button if necessary
-        Me.btnAdd.Enabled = (Me.lvOptionItems.Items.Count < 10)
+        Me.btnAdd.Enabled = (Me.lvOptionItems.Items.Count < MAXOPTIONITEMS)
 
     End Sub
 
@@ -90,7 +90,7 @@ Public Class frmMinozaAddWorktype
         EditOptionItem(namesInUse, lvItem, True)
 
         'disable the add button if necessary
-        Me.btnAdd.Enabled = (Me.lvOptionItems.Items.Count < 10)
+        Me.btnAdd.Enabled = (Me.lvOptionItems.Items.Count < MAXOPTIONITEMS)
 
     End Sub
 
@@ -157,7 +157,7 @@ Public Class frmMinozaAddWorktype
             Me.lvOptionItems.Items.Remove(Me.lvOptionItems.SelectedItems(0))
 
             'disable the add button if necessary
-            Me.btnAdd.Enabled = (Me.lvOptionItems.Items.Count < 10)
+            Me.btnAdd.Enabled = (Me.lvOptionItems.Items.Count < MAXOPTIONITEMS)
 
             Me.lvOptionItems.Focus()
 

@@ -136,13 +136,13 @@ Public Class frmMinozaConfig
         Me.rbStorage.Checked = _minozaSettings.basicGeneralSet.usbModeSetting = SetModeKind.Storage
         Me.rbComposite.Checked = _minozaSettings.basicGeneralSet.usbModeSetting = SetModeKind.Composite
         ' alarm tone settings
-        Me.chkAlarmError.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And 1) > 0
-        Me.chkAlarmPreEnd.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And 2) > 0
-        Me.chkAlarmButton.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And 4) > 0
-        Me.chkAlarmNotification.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And 16) > 0
+        Me.chkAlarmError.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And BeepEventType.Error) > 0
+        Me.chkAlarmPreEnd.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And BeepEventType.PreEnd) > 0
+        Me.chkAlarmButton.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And BeepEventType.ButtonOperation) > 0
+        Me.chkAlarmNotification.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And BeepEventType.Notification) > 0
         ' The recording checkbox is hidden outside the 7000 series but is still loaded and saved,
         ' so bit 32 passes through unchanged there.
-        Me.chkAlarmRecording.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And 32) > 0
+        Me.chkAlarmRecording.Checked = (_minozaSettings.advanceGeneralData.beepEventTypeSetting And BeepEventType.Recording) > 0
         ' slide switch guide
         Me.rbSlideSwitchGuideOff.Checked = _minozaSettings.advanceGeneralData.slideSwitchGuideSetting = OnOffSetting.Off
         Me.rbSlideSwitchGuideOn.Checked = _minozaSettings.advanceGeneralData.slideSwitchGuideSetting = OnOffSetting.On
@@ -179,11 +179,11 @@ Public Class frmMinozaConfig
         Me.rbCueSoundOff.Checked = _minozaSettings.basicPlaybackData.cueReviewSoundSetting = OnOffSetting.Off
         Me.rbCueSoundOn.Checked = _minozaSettings.basicPlaybackData.cueReviewSoundSetting = OnOffSetting.On
 
-        Dim sc As Integer = CInt(_minozaSettings.basicPlaybackData.cueReviewSpeedSetting)
+        Dim cueSpeed As Integer = CInt(_minozaSettings.basicPlaybackData.cueReviewSpeedSetting)
         ' Out-of-range speeds are skipped, because TrackBar.Value throws outside 1 to 5. The
         ' designer default of 3 then stays.
-        If 1 <= sc AndAlso sc <= 5 Then
-            Me.trckSpeed.Value = sc
+        If 1 <= cueSpeed AndAlso cueSpeed <= 5 Then
+            Me.trckSpeed.Value = cueSpeed
         End If
 
         ' recording format setting
@@ -472,11 +472,11 @@ Public Class frmMinozaConfig
 
         ' alarm tone settings
         Dim eventTypeValue As UInt16 = 0
-        If chkAlarmError.Checked Then eventTypeValue = CUShort(eventTypeValue Or 1)
-        If chkAlarmPreEnd.Checked Then eventTypeValue = CUShort(eventTypeValue Or 2)
-        If chkAlarmButton.Checked Then eventTypeValue = CUShort(eventTypeValue Or 4)
-        If chkAlarmNotification.Checked Then eventTypeValue = CUShort(eventTypeValue Or 16)
-        If chkAlarmRecording.Checked Then eventTypeValue = CUShort(eventTypeValue Or 32)
+        If chkAlarmError.Checked Then eventTypeValue = CUShort(eventTypeValue Or BeepEventType.Error)
+        If chkAlarmPreEnd.Checked Then eventTypeValue = CUShort(eventTypeValue Or BeepEventType.PreEnd)
+        If chkAlarmButton.Checked Then eventTypeValue = CUShort(eventTypeValue Or BeepEventType.ButtonOperation)
+        If chkAlarmNotification.Checked Then eventTypeValue = CUShort(eventTypeValue Or BeepEventType.Notification)
+        If chkAlarmRecording.Checked Then eventTypeValue = CUShort(eventTypeValue Or BeepEventType.Recording)
         _minozaSettings.advanceGeneralData.beepEventTypeSetting = eventTypeValue
 
         ' slide switch guide

@@ -41,7 +41,7 @@ Public Class frmSelectFiles
             ' Codes outside CompressionMode stay as the raw number, because FormattingApplied is
             ' left unset.
             If System.Enum.IsDefined(GetType(CompressionMode), Convert.ToUInt32(e.Value)) Then
-                e.Value = CStr(CType(CType(Convert.ToUInt32(e.Value), CompressionMode), [Enum]).ToString)
+                e.Value = CType(Convert.ToUInt32(e.Value), CompressionMode).ToString()
                 e.FormattingApplied = True
             End If
         End If

@@ -141,7 +141,7 @@ Public Class ucFolderPage
             _folderPropertyList.encryptionflgList(cmbFolder.SelectedIndex) = OnOffSetting.Off
         Else
             ' The password check applies only to folders that were not encrypted at load.
-            If _EncryptedFolderList.Contains(_cmbFolder.SelectedIndex) = False AndAlso String.IsNullOrEmpty(_folderPropertyList.encryptionPasswardList(cmbFolder.SelectedIndex)) = True Then
+            If _EncryptedFolderList.Contains(cmbFolder.SelectedIndex) = False AndAlso String.IsNullOrEmpty(_folderPropertyList.encryptionPasswardList(cmbFolder.SelectedIndex)) = True Then
                 MessageBox.Show(Me, "Please input encryption password." _
                 , "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 ' Setting index 0 raises this handler again, which stores the encryption flag as

@@ -177,16 +177,16 @@ Public Class ucHandsFree
             SetComboBoxItem(cmbRewPedal, FunctionID.FootSWRevButton)
         ElseIf rbHandsFreeDictation.Checked AndAlso cmbFootPedalModel.SelectedIndex > 0 Then
             SetComboBoxItem(cmbTopPedal, FunctionID.FootSWNewButton)
-            ' The numbers are cast straight to FunctionID. If no item in the current list has that
-            ' value, SetComboBoxItem clears the pedal's selection.
-            SetComboBoxItem(cmbFFPedal, CType(If(cmbFootPedalModel.SelectedIndex = 1, 32, 37), FunctionID))
+            ' If no item in the current list has that value, SetComboBoxItem clears the pedal's
+            ' selection.
+            SetComboBoxItem(cmbFFPedal, If(cmbFootPedalModel.SelectedIndex = 1, FunctionID.FootSWRevButton, FunctionID.FootSWNewButton))
             SetComboBoxItem(cmbListenPedal, FunctionID.FootSWRecButton)
-            SetComboBoxItem(cmbRewPedal, CType(If(cmbFootPedalModel.SelectedIndex = 1, 35, 32), FunctionID))
+            SetComboBoxItem(cmbRewPedal, If(cmbFootPedalModel.SelectedIndex = 1, FunctionID.FootSWRecButton, FunctionID.FootSWRevButton))
         ElseIf rbHandsFreeTranscription.Checked AndAlso cmbFootPedalModel.SelectedIndex > 0 Then
             SetComboBoxItem(cmbTopPedal, FunctionID.FootSWFfButton)
-            SetComboBoxItem(cmbFFPedal, CType(If(cmbFootPedalModel.SelectedIndex = 1, 32, 34), FunctionID))
+            SetComboBoxItem(cmbFFPedal, If(cmbFootPedalModel.SelectedIndex = 1, FunctionID.FootSWRevButton, FunctionID.FootSWFfButton))
             SetComboBoxItem(cmbListenPedal, FunctionID.FootSWPlayButton)
-            SetComboBoxItem(cmbRewPedal, CType(If(cmbFootPedalModel.SelectedIndex = 1, 33, 32), FunctionID))
+            SetComboBoxItem(cmbRewPedal, If(cmbFootPedalModel.SelectedIndex = 1, FunctionID.FootSWPlayButton, FunctionID.FootSWRevButton))
         End If
     End Sub
 

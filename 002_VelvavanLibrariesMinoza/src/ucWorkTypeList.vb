@@ -46,7 +46,7 @@ Public Class ucWorktypeList
             w.ID = _workTypeList.workTypeNameList(wt)
             w.Barcode = _workTypeList.barcodeOptionList(wt)
 
-            For i As Integer = 0 To 9
+            For i As Integer = 0 To SystemInformationSinceVer3.WORKTYPE_LIST_OPTIONITEM_COUNT - 1
                 ' Only slots with a non-empty label become option items, so gaps close up on the
                 ' next save. For example, labels in slots 0 and 3 are written back to slots 0 and
                 ' 1.
@@ -74,7 +74,7 @@ Public Class ucWorktypeList
         For wt As Integer = 0 To _maxNumberOfItems - 1
             _workTypeList.workTypeNameList(wt) = ""
             _workTypeList.barcodeOptionList(wt) = BarcodeOption.All
-            For i As Integer = 0 To 9
+            For i As Integer = 0 To SystemInformationSinceVer3.WORKTYPE_LIST_OPTIONITEM_COUNT - 1
                 _workTypeList.optionItemDataList(wt).inputList(i) = OnOffSetting.Off
                 _workTypeList.optionItemDataList(wt).labelList(i) = ""
                 _workTypeList.optionItemDataList(wt).defaultList(i) = ""
