@@ -3,8 +3,9 @@
 ' This file: the enums and interfaces that 001_VelvavanLibrariesDPM and 003_DPMOffload use, and
 ' nothing else. The numbers are the ones the callers imply (combo positions, literals, CType(26..28),
 ' CType(14)); elsewhere they are only distinct. The files spell some members in up to four ways
-' (dpmXxx, dpmType_Xxx, DpmdXXX on load in DPMConfig.4, DPM_XXX on save in DPMConfig.5): the
-' spellings of one member share one value, so that a setting saved is the one loaded.
+' (dpmXxx, dpmType_Xxx, DpmdXXX on load in DPMConfig.LoadSettings, DPM_XXX on save in
+' DPMConfig.SaveSettings): the spellings of one member share one value, so that a setting saved
+' is the one loaded.
 
 Namespace DPMCONTROLLib
 
@@ -35,8 +36,8 @@ Namespace DPMCONTROLLib
         dpmDownloadFilterPrefix = 3
     End Enum
 
-    ' 26, 27 and 28 are the 8000-series layout (DPMConfig.6 matches them by number; 28 also gets
-    ' "Scan barcode"). DPMConfig.3 names that trio DS_2600/7000/8000 and 003 names its own
+    ' 26, 27 and 28 are the 8000-series layout (DPMConfig.AvailableSettings matches them by number; 28 also gets
+    ' "Scan barcode"). DPMConfig.Events names that trio DS_2600/7000/8000 and 003 names its own
     ' 8000-series trio Voice8000/Prompter7000/Prompter8000: both are put on 26..28, in the order
     ' the files list them. The other types only need to be distinct and outside 26..28.
     Public Enum dpmDeviceType
@@ -237,7 +238,7 @@ Namespace DPMCONTROLLib
         DPM_RECSTATE_PLAYBACK = 4
     End Enum
 
-    ' Distinct inside each combo; 14 is "Scan barcode" (DPMConfig.6 CType(14, ...), no name).
+    ' Distinct inside each combo; 14 is "Scan barcode" (DPMConfig.AvailableSettings CType(14, ...), no name).
     ' DPM_BTNCFG_NONE, the save's "nothing", is the combos' "<Disabled>".
     Public Enum dpmSmartButtonConfiguration
         dpmSmartButtonDisabled = 0
@@ -397,7 +398,7 @@ Namespace DPMCONTROLLib
 
     Public Interface IDPMDevice
         Property DeviceSettings As IDPMDeviceSettings
-        ReadOnly Property DeviceCapacilities As IDPMDeviceCapabilities ' spelled as DPMConfig.3.vb:163 has it
+        ReadOnly Property DeviceCapacilities As IDPMDeviceCapabilities ' spelled as DPMConfig.Events.vb:163 has it
         ReadOnly Property DeviceType As dpmDeviceType
         ReadOnly Property MACAddress As String ' the serial number
         ReadOnly Property DriveLetter As String

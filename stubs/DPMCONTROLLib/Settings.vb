@@ -22,7 +22,7 @@ Namespace DPMCONTROLLib
             End Get
         End Property
 
-        ' What the recorder offers; DPMConfig.3 needs at least 4 keywords, hence the defaults.
+        ' What the recorder offers; DPMConfig.Events needs at least 4 keywords, hence the defaults.
         Public ReadOnly Property KeywordUsageCount As Integer Implements IDPMDeviceSettings.KeywordUsageCount
             Get
                 Return Number(Values, "KeywordUsageCount", 4)
