@@ -86,7 +86,7 @@ Partial Class frmInputBox
 
     End Sub
     Friend WithEvents lblPrompt As System.Windows.Forms.Label
-    Friend WithEvents txtPassword As System.Windows.Forms.TextBox
+    Public WithEvents txtPassword As System.Windows.Forms.TextBox
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
 End Class
