@@ -260,10 +260,10 @@ Partial Public Class DPMConfig
             cmbVoiceCommandType.SelectedIndex = 0
         End If
 
-        ' This is the number of checkbox cells in row 2, not the number checked. For example,
-        ' three checkbox cells give recordCount 3, so every scan-action cell below is forced on
+        ' This is the number of checked checkbox cells in row 2. For example,
+        ' three checked cells give recordCount 3, so every scan-action cell below is forced on
         ' and locked.
-        Dim recordCount As Integer = dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = 2 AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType))).Select(Function(c) c.item).Count()
+        Dim recordCount As Integer = dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = 2 AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType)) AndAlso True.Equals(c.item.Value)).Select(Function(c) c.item).Count()
 
         'Key press (s) : check automatically % disable if Recording is checked
         For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = DPMCONTROLLib.dpmKeywordOptions.dpmKWOScanAction AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType))).Select(Function(c) DirectCast(c.item, DataGridViewCheckBoxCell))
@@ -276,8 +276,9 @@ Partial Public Class DPMConfig
             SetCellEnabled(cell, recordCount <= 1)
         Next
 
-        ' Same rule as above, with the dpmKWORecord row driving the dpmKWOBarcodeScan row.
-        Dim barcodeCount As Integer = dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = DPMCONTROLLib.dpmKeywordOptions.dpmKWORecord AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType))).Select(Function(c) c.item).Count()
+        ' Same rule as above, with the checked cells of the dpmKWORecord row driving the
+        ' dpmKWOBarcodeScan row.
+        Dim barcodeCount As Integer = dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = DPMCONTROLLib.dpmKeywordOptions.dpmKWORecord AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType)) AndAlso True.Equals(c.item.Value)).Select(Function(c) c.item).Count()
         For Each cell As DataGridViewCheckBoxCell In dgKeywordOptions.Rows.OfType(Of DataGridViewRow).SelectMany(Function(dr) dr.Cells.OfType(Of DataGridViewCell)(), Function(dr, item) New With {.dr = dr, .item = item}).Where(Function(c) c.dr.Index = DPMCONTROLLib.dpmKeywordOptions.dpmKWOBarcodeScan AndAlso ((GetType(DataGridViewCheckBoxCell)).Equals(c.item.GetType))).Select(Function(c) DirectCast(c.item, DataGridViewCheckBoxCell))
             If barcodeCount > 1 AndAlso Not True.Equals(cell.Value) Then
                 cell.Value = True
@@ -326,7 +327,7 @@ Partial Public Class DPMConfig
     End Function
 
     Private Function ValidateInput(ByVal value As String) As Boolean
-        Return System.Text.RegularExpressions.Regex.IsMatch(value, "[ A-Za-z0-9_\-/#*+@&'çàâèéêîôûßÄäÖöÜüÅåÆæ]")
+        Return System.Text.RegularExpressions.Regex.IsMatch(value, "^[ A-Za-z0-9_\-/#*+@&'çàâèéêîôûßÄäÖöÜüÅåÆæ]+\z")
     End Function
 
 #End Region
