@@ -207,7 +207,7 @@ Public Class AudioDevice
     ''' <remarks></remarks>
     Public Function GetLEDSwitchCondition(ByRef ledSwitch As LEDSwitchCondition) As ResultCode
         'Initializes the code value to be returned.
-        ledSwitch = LEDSwitchCondition.Off
+        ledSwitch = LEDSwitchCondition.UnSupport
         If audioControlInterface Is Nothing Then
             'No device interface in OLDMAudioControl2 mode.
             Return ResultCode.ErrorNoData
