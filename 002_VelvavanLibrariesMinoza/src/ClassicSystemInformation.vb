@@ -64,6 +64,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 alarmPlaybackInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMAlarmPlaybackInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -71,6 +72,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 voiceGuidanceInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMVoiceGuidanceInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -78,6 +80,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 voicePlaybackInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMVoicePlaybackInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -85,6 +88,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 voiceRecordInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMVoiceRecordInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -92,6 +96,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 voiceDispInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMVoiceDispInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -99,6 +104,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 timerRecordingInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMTimerRecordingInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -106,6 +112,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 musicPlaybackInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMMusicPlaybackInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -113,6 +120,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 musicDisplayInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMMusicDispPlayInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -120,6 +128,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 commentTableInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMCommentTableInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -127,6 +136,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 folderTableInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMFolderTableInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -134,6 +144,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 jobDatabaseInfoInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMJobDatabaseInfo)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -141,6 +152,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 authorIDTableInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMAuthorIDTable)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -148,6 +160,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 worktypeIDTableInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMWorktypeIDTable)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -155,6 +168,7 @@ Public Class ClassicSystemInformation
         If result = True Then
             If ptr <> IntPtr.Zero Then
                 optionItemIDTableInterface = DirectCast(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMOptionItemIDTable)
+                System.Runtime.InteropServices.Marshal.Release(ptr)
             End If
         End If
 
@@ -880,11 +894,16 @@ Public Class ClassicSystemInformation
 
     Private Function SetVoicePlaybackInfoData(ByVal voicePlayback As VoicePlaybackInfo) As Boolean
 
-        ' recorderInformationClass must not be Nothing when this runs, because its support
-        ' information decides which skip fields are written below.
+        ' The support information of recorderInformationClass decides which skip fields are
+        ' written below, so nothing is written when it cannot be obtained.
         Dim isError As Boolean = False
         Dim supportInfo As PlaybackSupportInfo = Nothing
-        recorderInformationClass.GetPlaybackSupportInfo(supportInfo)
+        If recorderInformationClass Is Nothing Then
+            Return False
+        End If
+        If recorderInformationClass.GetPlaybackSupportInfo(supportInfo) <> ResultCode.Success Then
+            Return False
+        End If
 
         Try
             If voicePlayback.voicePlayMode = PlayMode.UnSupport Then
@@ -2082,14 +2101,16 @@ Public Class ClassicSystemInformation
         Dim index As UInt16
         ' There is no Try around this loop. A failed read throws to the caller instead of
         ' returning ErrorGetAnyData, and the count comes from the device entry count alone.
-        For index = 0 To folderTable.folderTemplateEntry - 1
-            Dim folderTemplate As String = folderTableInfoInterface.FolderTemplate(index)
-            If folderTemplate = Nothing Then
-                folderTemplate = ""
-            End If
-            folderTemplate = folderTemplate.TrimEnd()
-            folderTemplateList.Add(folderTemplate)
-        Next
+        If folderTable.folderTemplateEntry > 0 Then
+            For index = 0 To folderTable.folderTemplateEntry - 1
+                Dim folderTemplate As String = folderTableInfoInterface.FolderTemplate(index)
+                If folderTemplate = Nothing Then
+                    folderTemplate = ""
+                End If
+                folderTemplate = folderTemplate.TrimEnd()
+                folderTemplateList.Add(folderTemplate)
+            Next
+        End If
         folderTable.folderTemplateList = folderTemplateList.ToArray()
 
         Return ResultCode.Success
@@ -2143,7 +2164,7 @@ Public Class ClassicSystemInformation
         End Try
 
         Try
-            Dim index As UInt16
+            Dim index As Integer
             Dim bytes As Byte()
 
             ' The loop runs to folderTemplateEntry, not to the list length. A
@@ -2333,7 +2354,7 @@ Public Class ClassicSystemInformation
 
         Dim authorIDList As New List(Of String)
         Try
-            Dim index As UInt16
+            Dim index As Integer
             Dim authorID As String = ""
             ' The count of entries read comes from NumOfAuthorEntry alone. A failed read stops
             ' the list and returns partial data with ErrorGetAnyData.
@@ -2485,7 +2506,7 @@ Public Class ClassicSystemInformation
 
         Dim workTypeIDList As New List(Of String)
         Try
-            Dim index As UInt16
+            Dim index As Integer
             Dim workTypeID As String = ""
             For index = 0 To workTypeIDInfo.workTypeIDEntry - 1
                 workTypeID = worktypeIDTableInterface.WorkTypeID(index)
@@ -2626,7 +2647,7 @@ Public Class ClassicSystemInformation
 
         Dim optionItemIDList As New List(Of String)
         Try
-            Dim index As UInt16
+            Dim index As Integer
             Dim optionItemID As String = ""
             For index = 0 To optionItemInfo.optionItemEntry - 1
                 optionItemID = optionItemIDTableInterface.OptionItemID(index)
