@@ -25,7 +25,7 @@ Public Class Config
             ' Failures here are swallowed, so Globals.DataPath keeps its earlier value when
             ' the file is missing or unreadable.
             If System.IO.File.Exists(System.IO.Path.Combine(My.Application.Info.DirectoryPath, "datapath.txt")) Then
-                Globals.DataPath = System.IO.File.ReadAllText(System.IO.Path.Combine(My.Application.Info.DirectoryPath, "datapath.txt"))
+                Globals.DataPath = System.IO.File.ReadAllText(System.IO.Path.Combine(My.Application.Info.DirectoryPath, "datapath.txt")).Trim()
             End If
         Catch
         End Try
