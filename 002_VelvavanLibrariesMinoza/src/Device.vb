@@ -148,7 +148,11 @@ Public Class Device
   '***************************************************************************************************************
   Public Sub DeleteStorageInformation()
 
-    storageDevClass = Nothing
+    If Not (storageDevClass Is Nothing) Then
+      RemoveHandler storageDevClass.AuthorIDChangeNotify, AddressOf OnChangeAuthorID
+      storageDevClass.Dispose()
+      storageDevClass = Nothing
+    End If
 
     ' Clears only bit 1, the storage bit, and keeps the others. Example: 15 becomes 14, and 1
     ' becomes 0.
@@ -314,6 +318,7 @@ Public Class Device
     result = GetInterfaceFromSDK(IID, nIntPtr)
     If result AndAlso nIntPtr <> IntPtr.Zero Then
       oLDMStorageOperation = CType(Marshal.GetObjectForIUnknown(nIntPtr), IOLDMStorageOperation7)
+      Marshal.Release(nIntPtr)
     End If
 
     Dim oLDMDVRConfiguration As IOLDMDVRConfiguration = Nothing
@@ -322,6 +327,7 @@ Public Class Device
     result = GetInterfaceFromSDK(IID, nIntPtr)
     If result AndAlso nIntPtr <> IntPtr.Zero Then
       oLDMDVRConfiguration = CType(Marshal.GetObjectForIUnknown(nIntPtr), IOLDMDVRConfiguration)
+      Marshal.Release(nIntPtr)
     End If
 
     ' A storage wrapper needs IOLDMStorageOperation7. The DVR configuration is optional, but
@@ -360,6 +366,7 @@ Public Class Device
     result = GetInterfaceFromSDK(IID, nIntPtr)
     If result AndAlso nIntPtr <> IntPtr.Zero Then
       oLDMHIDOperation2 = CType(Marshal.GetObjectForIUnknown(nIntPtr), IOLDMHIDOperation2)
+      Marshal.Release(nIntPtr)
     End If
 
     If Not (oLDMHIDOperation2 Is Nothing) Then
@@ -369,6 +376,7 @@ Public Class Device
       result = GetInterfaceFromSDK(IID, nIntPtr)
       If result AndAlso nIntPtr <> IntPtr.Zero Then
         oLDMDirectrecConfiguration2 = CType(Marshal.GetObjectForIUnknown(nIntPtr), IOLDMDirectrecConfiguration2)
+        Marshal.Release(nIntPtr)
       End If
       '* Create HIDDevice class
       hidDevClass = New HIDDevice(oLDMHIDOperation2, oLDMDirectrecConfiguration2)
@@ -397,6 +405,7 @@ Public Class Device
     result = GetInterfaceFromSDK(IID, nInPtr)
     If result AndAlso nInPtr <> IntPtr.Zero Then
       oAudioControl = CType(Marshal.GetObjectForIUnknown(nInPtr), IOLDMAudioControl2)
+      Marshal.Release(nInPtr)
     End If
 
     If Not (oAudioControl Is Nothing) Then
@@ -763,7 +772,8 @@ Public Class Device
     ' HID is asked first. ODI recorder core info is used only when HID gives no type.
     If type = ButtonType.UnKnown _
     AndAlso keepData.deviceType = DeviceTypeKind.MinozaODI _
-    AndAlso Not (storageDev Is Nothing) AndAlso Not (storageDev.odiDev Is Nothing) Then
+    AndAlso Not (storageDev Is Nothing) AndAlso Not (storageDev.odiDev Is Nothing) _
+    AndAlso Not (storageDev.odiDev.recorderInfo Is Nothing) Then
 
       Dim recorderCoreInfo As RecorderCoreInfo = Nothing
       resultCode = storageDev.odiDev.recorderInfo.GetRecorderCoreInfo(recorderCoreInfo)
