@@ -456,6 +456,7 @@ Public Class DeviceController
                 Return False
             End If
             deviceConfig = CType(Marshal.GetObjectForIUnknown(iUnknowPtr), DMAPI.IOLDMDVRConfiguration)
+            Marshal.Release(iUnknowPtr)
             If deviceConfig Is Nothing Then
                 Return False
             End If
@@ -470,6 +471,7 @@ Public Class DeviceController
                 Return False
             End If
             recoderCoreInfo = CType(Marshal.GetObjectForIUnknown(iUnknowPtr), DMAPI.IOLDMRecorderCoreInfo)
+            Marshal.Release(iUnknowPtr)
             If recoderCoreInfo Is Nothing Then
                 Return False
             End If
