@@ -333,6 +333,13 @@ Public Class HIDDevice
 		End If
 
 		ReleaseProcess()
+
+		' Released after ReleaseProcess, whose Unadvise still needs buttonNotify.
+		If buttonNotify IsNot Nothing Then
+			RemoveHandler buttonNotify.ButtonEventNotify, AddressOf OnButtonEventNotify
+			buttonNotify.ReleaseControl()
+			buttonNotify = Nothing
+		End If
 	End Sub
 
 	''' <summary>
@@ -393,6 +400,16 @@ Public Class HIDDevice
 			' or each button callback blocks.
 			invokeControl = New Control()
 			invokeControl.CreateControl()
+		End Sub
+
+		''' <summary>
+		''' Disposes the control used for cross-thread calling.
+		''' </summary>
+		Public Sub ReleaseControl()
+			If invokeControl IsNot Nothing Then
+				invokeControl.Dispose()
+				invokeControl = Nothing
+			End If
 		End Sub
 
 		''' <summary>
