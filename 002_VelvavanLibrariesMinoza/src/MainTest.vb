@@ -12,9 +12,9 @@ Public Class MainTest
 
         Dim dataPath As String = My.Application.Info.DirectoryPath
         If File.Exists(Path.Combine(My.Application.Info.DirectoryPath, "datapath.txt")) Then
-            ' The whole file text is used as the folder, so the file must hold only the path, with
-            ' no trailing line break or spaces.
-            dataPath = File.ReadAllText(Path.Combine(My.Application.Info.DirectoryPath, "datapath.txt"))
+            ' The whole file text, without leading or trailing line breaks or spaces, is used as
+            ' the folder.
+            dataPath = File.ReadAllText(Path.Combine(My.Application.Info.DirectoryPath, "datapath.txt")).Trim()
         End If
 
         'Initializes the config object to be set into the wrapper
