@@ -65,28 +65,34 @@ Public Class RecorderInformation
             ' The cast queries the COM object for the interface; a refusal throws out of the
             ' constructor.
             recorderCoreInfoInterface = CType(Marshal.GetObjectForIUnknown(ptr), IOLDMRecorderCoreInfo5)
+            Marshal.Release(ptr)
         End If
 
         ' サポート情報取得
         supported = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMDisplaySupportInfo, ptr)
         If (supported AndAlso ptr <> IntPtr.Zero) Then
             displaySupportInfoInterface = CType(Marshal.GetObjectForIUnknown(ptr), IOLDMDisplaySupportInfo)
+            Marshal.Release(ptr)
         End If
         supported = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMPlaybackSupportInfo, ptr)
         If (supported AndAlso ptr <> IntPtr.Zero) Then
             playbackSupportInfoInterface = CType(Marshal.GetObjectForIUnknown(ptr), IOLDMPlaybackSupportInfo)
+            Marshal.Release(ptr)
         End If
         supported = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMRecordSupportInfo, ptr)
         If (supported AndAlso ptr <> IntPtr.Zero) Then
             recordSupportInfoInterface = CType(Marshal.GetObjectForIUnknown(ptr), IOLDMRecordSupportInfo)
+            Marshal.Release(ptr)
         End If
         supported = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMRecordVoiceGuidance, ptr)
         If (supported AndAlso ptr <> IntPtr.Zero) Then
             recordVoiceGuidanceInterface = CType(Marshal.GetObjectForIUnknown(ptr), IOLDMRecordVoiceGuidance)
+            Marshal.Release(ptr)
         End If
         supported = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMRecordIconData, ptr)
         If (supported AndAlso ptr <> IntPtr.Zero) Then
             recordIconDataInterface = CType(Marshal.GetObjectForIUnknown(ptr), IOLDMRecordIconData)
+            Marshal.Release(ptr)
         End If
     End Sub
 
@@ -350,7 +356,7 @@ Public Class RecorderInformation
         Try
             ' numOfVoiceGuidanceFile sets the number of calls; EnumVoiceGuidanceFile takes no
             ' index, so the call order decides which name comes back.
-            For i = 0 To voiceGuid.numOfVoiceGuidanceFile - 1
+            For i = 1 To voiceGuid.numOfVoiceGuidanceFile
 
                 vgn = ""
 
