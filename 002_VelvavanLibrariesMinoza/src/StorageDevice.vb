@@ -619,10 +619,10 @@ Public Class StorageDevice
 
         Dim folderNameList As List(Of String) = New List(Of String)
         ' Folder names are collected in order while reads succeed. After the first folder that
-        ' fails, each later success appends an empty placeholder and then the name, and the
-        ' overall result becomes ErrorGetAnyData. Example: folders 1 and 2 read as A and B,
-        ' folder 3 fails, folder 4 reads as D, and folders 5 to 7 fail. The list is then A, B,
-        ' empty, D.
+        ' fails, each later success pads with empty placeholders up to its folder position and
+        ' then appends the name, and the overall result becomes ErrorGetAnyData. Example:
+        ' folders 1 and 2 read as A and B, folder 3 fails, folder 4 reads as D, and folders 5 to
+        ' 7 fail. The list is then A, B, empty, D.
         Dim getFolderName_onlyListA As Boolean = True
         For folderNo As Integer = 1 To 7
             Dim folderName As String = ""
@@ -636,7 +636,9 @@ Public Class StorageDevice
             Else
                 If resultCode_ = Minoza.ResultCode.Success Then
                     ' avoid index shift
-                    folderNameList.Add("")
+                    Do While folderNameList.Count < folderNo - 1
+                        folderNameList.Add("")
+                    Loop
                     folderNameList.Add(folderName)
                     get_error = True
                 End If
@@ -1337,9 +1339,9 @@ Public Class StorageDevice
             Dim name() As String = CType(nameArray, String())
             Dim id() As String = CType(idArray, String())
 
-            ReDim optionItems(numOfEntry - 1)
+            ReDim optionItems(CInt(numOfEntry) - 1)
 
-            For i As UInteger = 0 To numOfEntry - 1
+            For i As Integer = 0 To CInt(numOfEntry) - 1
                 optionItems(i).name = name(i).TrimEnd()
                 optionItems(i).id = id(i).TrimEnd()
             Next
@@ -1462,9 +1464,9 @@ Public Class StorageDevice
             Dim startTime() As UInteger = CType(arrayStartTime, UInteger())
             Dim endTime() As UInteger = CType(arrayEndTime, UInteger())
 
-            ReDim verbalComments(numOfEntry - 1)
+            ReDim verbalComments(CInt(numOfEntry) - 1)
 
-            For i As UInteger = 0 To numOfEntry - 1
+            For i As Integer = 0 To CInt(numOfEntry) - 1
                 verbalComments(i).startTime = startTime(i)
                 verbalComments(i).endTime = endTime(i)
             Next
