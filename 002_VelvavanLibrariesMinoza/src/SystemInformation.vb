@@ -61,6 +61,7 @@ Public Class SystemInformation
             ' Wraps the raw IUnknown pointer in a runtime callable wrapper typed to the requested
             ' interface.
             generalMenuInfoIntr = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(generalMenuInfoIntrPtr), olydvmgr.IOLDMGeneralMenuInfo)
+            System.Runtime.InteropServices.Marshal.Release(generalMenuInfoIntrPtr)
         End If
         If (generalMenuInfoIntr Is Nothing) Then
         Else
@@ -88,6 +89,7 @@ Public Class SystemInformation
 
         If (result = True) AndAlso (basicGeneralInfoIntrPtr <> CType(0, IntPtr)) Then
             basicGeneralInfoIntr = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(basicGeneralInfoIntrPtr), olydvmgr.IOLDMBasicGeneralSetting)
+            System.Runtime.InteropServices.Marshal.Release(basicGeneralInfoIntrPtr)
         End If
         If (basicGeneralInfoIntr Is Nothing) Then
         Else
