@@ -127,60 +127,72 @@ Public Class SystemInformationSinceVer3
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMBasicPlaybackSetting4, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             basicPlaybackSettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMBasicPlaybackSetting4)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMBasicRecordingSetting, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             basicRecordingSettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMBasicRecordingSetting)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMBasicDisplaySetting3, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             basicDisplaySettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMBasicDisplaySetting3)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMAdvancedGeneralSetting3, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             advancedGeneralSettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMAdvancedGeneralSetting3)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMAdvancedDisplaySetting3, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             advancedDisplaySettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMAdvancedDisplaySetting3)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMSecuritySetting, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             securitySettingIngerface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMSecuritySetting)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMDictationSetting, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             dictationSettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMDictationSetting)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMWorktypeList, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             worktypeListInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMWorktypeList)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMAuthorProfileList, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             authorProfileListInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMAuthorProfileList)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMFolderPropertyList3, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             folderPropertyListInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMFolderPropertyList3)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMFunctionButtonSetting2, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             functionButtonSettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMFunctionButtonSetting2)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
 
         ret = GetInterfaceFromSDK(DeviceManagerID.IID_IOLDMFootPedalSetting3, ptr)
         If ret = True AndAlso (IntPtr.Zero <> ptr) Then
             footPedalSettingInterface = CType(System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(ptr), olydvmgr.IOLDMFootPedalSetting3)
+            System.Runtime.InteropServices.Marshal.Release(ptr)
         End If
     End Sub
 
@@ -3009,7 +3021,7 @@ Public Class SystemInformationSinceVer3
             authorProfileInfo.authorProfileLockSetting = CType(authorProfileListInterface.AuthorProfileLockSetting, LockSetting)
 
         Catch ex As Exception
-
+            error_Flg = True
         End Try
 
         ' -- AuthorID
@@ -3518,7 +3530,7 @@ Public Class SystemInformationSinceVer3
         Try
             i = 0
             While (i < numOfEntry) AndAlso (i < folderPropertyInfo.folderPropertyLockSettingList.Length)
-                folderPropertyListInterface.FolderProperty(i) = CType(folderPropertyInfo.folderPropertyList(i), Byte)
+                folderPropertyListInterface.FolderPropertyLockSetting(i) = CType(folderPropertyInfo.folderPropertyLockSettingList(i), Byte)
                 i = CUShort(i + 1)
             End While
         Catch ex As Exception

@@ -351,7 +351,7 @@ Namespace olydvmgr
         Sub Flush()
         Property FolderName(ByVal index As UShort) As String
         Property FolderProperty(ByVal index As UShort) As Byte
-        ReadOnly Property FolderPropertyLockSetting(ByVal index As UShort) As Byte
+        Property FolderPropertyLockSetting(ByVal index As UShort) As Byte
         ReadOnly Property NumOfEntry As UShort
         Sub Reset()
         ReadOnly Property Version As UInteger

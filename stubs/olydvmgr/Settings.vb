@@ -1039,10 +1039,13 @@ Namespace olydvmgr
             End Set
         End Property
 
-        Public ReadOnly Property FolderPropertyLockSetting(ByVal index As UShort) As Byte Implements IOLDMFolderPropertyList3.FolderPropertyLockSetting
+        Public Property FolderPropertyLockSetting(ByVal index As UShort) As Byte Implements IOLDMFolderPropertyList3.FolderPropertyLockSetting
             Get
-                Return 0
+                Return GetItem("FolderPropertyLockSetting", index, CByte(0))
             End Get
+            Set(ByVal value As Byte)
+                SetItem("FolderPropertyLockSetting", index, value)
+            End Set
         End Property
 
         Public WriteOnly Property EncryptionPassward(ByVal index As UShort) As String Implements IOLDMFolderPropertyList3.EncryptionPassward
