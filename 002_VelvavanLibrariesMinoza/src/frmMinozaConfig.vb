@@ -492,7 +492,7 @@ Public Class frmMinozaConfig
 
         ' Splash message setting
         _minozaSettings.advanceGeneralData.splashMessageSetting = If(rbTimeOfDay.Checked, SplashMessage.TimeDayGreeting, SplashMessage.CustomMessage)
-        _minozaSettings.advanceGeneralData.splashMessageStr = txtCustom.Text.Replace(ControlChars.Cr, Environment.NewLine)
+        _minozaSettings.advanceGeneralData.splashMessageStr = txtCustom.Text.Replace(ControlChars.CrLf, ControlChars.Cr).Replace(ControlChars.Cr, Environment.NewLine)
         'DVR JobNumber
         _minozaSettings.dvrInfo.jobNumber = Convert.ToUInt32(numJobNumber.Value)
 
