@@ -28,7 +28,7 @@ Public Partial Class ucAuthorList
         Using addAuthor As New frmMinozaAddAuthor
 
             addAuthor.currentAuthorList = (From lv In lvAuthorList.Items.Cast(Of ListViewItem)() _
-                                           Select lv.Text).ToList
+                                           Select CStr(lv.Tag)).ToList
             addAuthor.cmbPriority.SelectedIndex = 7
 
             If addAuthor.ShowDialog(Parent) = Windows.Forms.DialogResult.OK Then
@@ -52,7 +52,7 @@ Public Partial Class ucAuthorList
             ' The selected row is left out, so keeping its own ID is not seen as a clash.
             addAuthor.currentAuthorList = (From lv In lvAuthorList.Items.Cast(Of ListViewItem)() _
                                            Where lv.Text <> lvAuthorList.SelectedItems(0).Text _
-                                           Select lv.Text).ToList
+                                           Select CStr(lv.Tag)).ToList
             addAuthor.txtAuthorID.Text = CStr(Me.lvAuthorList.SelectedItems(0).Tag)
             ' SubItems(1) holds the combo index itself, so the priority round-trips as a
             ' SelectedIndex.
