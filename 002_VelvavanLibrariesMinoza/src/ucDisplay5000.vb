@@ -66,7 +66,7 @@ Public Class ucDisplay5000
 
         'update combobox with valid values
         DeleteComboBoxItem(cmbUpperArea, CType(cmbLowerArea.SelectedItem, ComboboxItem))
-        SetComboBoxItem(cmbUpperArea, CType(upperItem.Value, DisplayAreaSetting))
+        If upperItem IsNot Nothing Then SetComboBoxItem(cmbUpperArea, CType(upperItem.Value, DisplayAreaSetting))
 
         'initialize values
         cmbLowerArea.Items.Clear()
@@ -74,7 +74,7 @@ Public Class ucDisplay5000
 
         'update combobox with valid values
         DeleteComboBoxItem(cmbLowerArea, CType(cmbUpperArea.SelectedItem, ComboboxItem))
-        SetComboBoxItem(cmbLowerArea, CType(lowerItem.Value, DisplayAreaSetting))
+        If lowerItem IsNot Nothing Then SetComboBoxItem(cmbLowerArea, CType(lowerItem.Value, DisplayAreaSetting))
 
         isDataLoading = False
 
