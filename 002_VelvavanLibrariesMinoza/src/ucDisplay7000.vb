@@ -100,7 +100,7 @@ Public Class ucDisplay7000
         ' choices.
         DeleteComboBoxItem(Me.cmbUpperArea, CType(Me.cmbLowerArea.SelectedItem, ComboboxItem))
         DeleteComboBoxItem(Me.cmbUpperArea, CType(Me.cmbMiddleArea.SelectedItem, ComboboxItem))
-        SetComboBoxItem(Me.cmbUpperArea, CType(selectedCmb.Value, DisplayAreaSetting))
+        If selectedCmb IsNot Nothing Then SetComboBoxItem(Me.cmbUpperArea, CType(selectedCmb.Value, DisplayAreaSetting))
 
         Me.cmbMiddleArea.Items.Clear()
         Me.cmbMiddleArea.Items.AddRange(displayItems.ToArray)
@@ -108,13 +108,13 @@ Public Class ucDisplay7000
         ' upper, middle, lower.
         DeleteComboBoxItem(Me.cmbMiddleArea, CType(Me.cmbUpperArea.SelectedItem, ComboboxItem))
         DeleteComboBoxItem(Me.cmbMiddleArea, CType(Me.cmbLowerArea.SelectedItem, ComboboxItem))
-        SetComboBoxItem(Me.cmbMiddleArea, CType(selectedCmb2.Value, DisplayAreaSetting))
+        If selectedCmb2 IsNot Nothing Then SetComboBoxItem(Me.cmbMiddleArea, CType(selectedCmb2.Value, DisplayAreaSetting))
 
         Me.cmbLowerArea.Items.Clear()
         Me.cmbLowerArea.Items.AddRange(displayItems.ToArray)
         DeleteComboBoxItem(Me.cmbLowerArea, CType(Me.cmbUpperArea.SelectedItem, ComboboxItem))
         DeleteComboBoxItem(Me.cmbLowerArea, CType(Me.cmbMiddleArea.SelectedItem, ComboboxItem))
-        SetComboBoxItem(Me.cmbLowerArea, CType(selectedCmb3.Value, DisplayAreaSetting))
+        If selectedCmb3 IsNot Nothing Then SetComboBoxItem(Me.cmbLowerArea, CType(selectedCmb3.Value, DisplayAreaSetting))
         Me.isDataLoading = False
     End Sub
 
