@@ -104,9 +104,9 @@ Public Class ucFolderPage
             Exit Sub
         End If
 
-        ' Index 0 is the blank entry and -1 comes from clearing the items, so neither is written
-        ' back.
-        If cmbWorkType.SelectedIndex <= 0 Then
+        ' Index 0 is the blank entry and is stored as 0; -1 comes from clearing the items, so it
+        ' is not written back.
+        If cmbWorkType.SelectedIndex < 0 Then
             Exit Sub
         End If
 
