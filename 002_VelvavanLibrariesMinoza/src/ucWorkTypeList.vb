@@ -86,10 +86,11 @@ Public Class ucWorktypeList
 
         _workTypeList.promptSetting = CType(If(chkPromptWorktype.Checked, 1, 0), OnOffSetting)
         _workTypeList.workTypeListEntry = CType(lvWorktypeList.Items.Count, UInt16)
+        _workTypeList.activeWorkTypeList = WorkTypeList.noActiveWorkTypeListNumber
         For w As Integer = 0 To lvWorktypeList.Items.Count - 1
             Dim wt As MinozaWorktype = lvWorktypeList.Items(w).Tag
 
-            ' If no entry is active, activeWorkTypeList keeps whatever value it held before.
+            ' If no entry is active, activeWorkTypeList keeps noActiveWorkTypeListNumber.
             If wt.isActive Then
                 _workTypeList.activeWorkTypeList = w
             End If
