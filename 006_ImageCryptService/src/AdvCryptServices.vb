@@ -149,6 +149,7 @@ Class AdvCryptServices
             Dim fileName As String = name & ".aef"
             CheckHeaderParams(key)
             CheckHeaderParams(keyID)
+            CheckHeaderLength(keyID)
             Using fr As New IO.FileStream(name, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
                 _hash = HashEncoding.GetStreamHash(fr)
                 fr.Position = 0
@@ -174,6 +175,7 @@ Class AdvCryptServices
         If Not IsImageInUse(name) Then
             Dim fileName As String = name & ".aef"
             CheckHeaderParams(key)
+            CheckHeaderLength(key)
             Using fr As New IO.FileStream(name, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
                 _hash = HashEncoding.GetStreamHash(fr)
                 fr.Position = 0
@@ -275,6 +277,12 @@ Class AdvCryptServices
     Private Sub CheckHeaderParams(ByVal value As String)
         If value.Length > 110 Or value.Length = 0 Then
             Throw New InvalidOperationException("key length or key ID must be greater than 0 and less than 100 charectors")
+        End If
+    End Sub
+
+    Private Sub CheckHeaderLength(ByVal value As String)
+        If New TextEncoding().Encode(value).Length > Byte.MaxValue Then
+            Throw New InvalidOperationException("key or key ID is too long for the file header")
         End If
     End Sub
 
