@@ -160,6 +160,18 @@ Public Class DPMConfigTests
     End Sub
 
     <Fact>
+    Public Sub KeywordOptions_ABarcodeKeywordIsSaved()
+        Using rec As New Recorder()
+            Configure(Sub(cfg)
+                          Find(Of TabControl)(cfg, "TabControlMain").SelectedTab = Find(Of TabPage)(cfg, "tpKeywordOptions")
+                          Cell(cfg, "dgKeywordOptions", 0, 1).Value = True
+                          Click(cfg, "btnOK")
+                      End Sub)
+            Assert.Equal({"True", "False"}, {rec.Setting("DeviceSettings.KeywordBarcodeScan.0"), rec.Setting("DeviceSettings.KeywordVoiceCommand.0")})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ClosesWhenTheRecorderIsDisconnected()
         Using rec As New Recorder()
             Dim messages As List(Of String) = Configure(

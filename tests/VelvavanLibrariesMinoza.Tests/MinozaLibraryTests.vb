@@ -156,6 +156,42 @@ Public Class MinozaLibraryTests
         Assert.Equal("PATIENT", settings.workTypeList.optionItemDataList(index).labelList(0))
     End Sub
 
+    ''' <summary>
+    ''' ANNA and LETTER are the active author and worktype; folder 1 has MEMO.
+    ''' </summary>
+    <Fact>
+    Public Sub frmMinozaConfig_TheActiveAuthorIDIsTaken_TheActiveWorktypeDeleted_TheFolderWorktypeBlanked()
+        File.WriteAllLines(Path.Combine(_rec.Folder, "device.ini"), {"AuthorProfileList.NumOfAuthorProfileListEntry=1", "AuthorProfileList.AuthorID.0=ANNA",
+                                                                     "WorktypeList.NumOfWorktypeListEntry=2", "WorktypeList.WorkTypeName.0=LETTER",
+                                                                     "WorktypeList.WorkTypeName.1=MEMO", "FolderPropertyList3.AssignedWorkType.0=2"})
+        Dim settings As MinozaSettings = LoadSettings()
+        settings.advanceGeneralData.splashMessageStr = "Good" & Microsoft.VisualBasic.ControlChars.CrLf & "day"
+        Dim told As String = Nothing
+        Configure(settings, Sub(f)
+                                SelectTab(f, "tpAuthorList")
+                                WhenShown(Of frmMinozaAddAuthor)(Sub(a)
+                                                                     Find(Of TextBox)(a, "txtAuthorID").Text = "anna"
+                                                                     WhenMessageShown(Sub(box)
+                                                                                          told = box.Text
+                                                                                          box.Close()
+                                                                                          a.Close()
+                                                                                      End Sub)
+                                                                     Click(a, "btnOK")
+                                                                 End Sub)
+                                Click(Find(Of UserControl)(f, "UcAuthorList"), "btnAdd")
+                                SelectTab(f, "tpWorkTypeList")
+                                Find(Of ListView)(f, "lvWorktypeList").Items(0).Selected = True
+                                Click(Find(Of UserControl)(f, "UcWorktypeList"), "btnDelete")
+                                SelectTab(f, "tpFolders")
+                                Find(Of ComboBox)(f, "cmbWorkType").SelectedIndex = 0
+                            End Sub)
+        Assert.Equal("Author Property", told)
+        Assert.Equal({"ANNA"}, settings.authorProfileList.authorIDList)
+        Assert.Equal(WorkTypeList.noActiveWorkTypeListNumber, settings.workTypeList.activeWorkTypeList)
+        Assert.Equal(0, settings.folderPropertyList.assignedWorkTypeList(0))
+        Assert.Equal("Good" & Environment.NewLine & "day", settings.advanceGeneralData.splashMessageStr)
+    End Sub
+
     <Fact>
     Public Sub frmMinozaConfig_FolderRenameReachesTheRecorder_PasswordAndPinDialogs()
         Dim settings As MinozaSettings = LoadSettings()
