@@ -683,7 +683,7 @@ Public Class Device
       audioDevClass = Nothing
     End If
 
-    'SDK Issue 2 deviceMode propery (mode change) Deny, however start the mode change "true"
+    'deviceMode propery (mode change) Deny, however start the mode change "true"
     dmDeviceInterface.Mode = CUInt(deviceMode)
     ' AUTHORID_MAX_LEN (16) is also bit &H10 of deviceMode. Setting it marks a mode change in
     ' progress. Until ResetDeviceInfo rebuilds keepData, GetAuthorID, SetAuthorID, GetButtonType
@@ -957,7 +957,7 @@ Public Class Device
     Public modelName As String = ""
     Public authorID As String = ""
     Public venderID As UInteger = 0
-    Public productID As UInteger = 0 'SDK Issue 4
+    Public productID As UInteger = 0
     Public productID1 As UInteger = 0
     Public productID2 As UInteger = 0
     Public supportMode As UInteger = 0
