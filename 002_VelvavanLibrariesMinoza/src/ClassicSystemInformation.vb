@@ -2098,19 +2098,17 @@ Public Class ClassicSystemInformation
         folderTable.folderTemplateEntry = folderTableInfoInterface.NumOfFolderTemplateEntry
 
         Dim folderTemplateList As New List(Of String)
-        Dim index As UInt16
+        Dim index As Integer
         ' There is no Try around this loop. A failed read throws to the caller instead of
         ' returning ErrorGetAnyData, and the count comes from the device entry count alone.
-        If folderTable.folderTemplateEntry > 0 Then
-            For index = 0 To folderTable.folderTemplateEntry - 1
-                Dim folderTemplate As String = folderTableInfoInterface.FolderTemplate(index)
-                If folderTemplate = Nothing Then
-                    folderTemplate = ""
-                End If
-                folderTemplate = folderTemplate.TrimEnd()
-                folderTemplateList.Add(folderTemplate)
-            Next
-        End If
+        For index = 0 To folderTable.folderTemplateEntry - 1
+            Dim folderTemplate As String = folderTableInfoInterface.FolderTemplate(index)
+            If folderTemplate = Nothing Then
+                folderTemplate = ""
+            End If
+            folderTemplate = folderTemplate.TrimEnd()
+            folderTemplateList.Add(folderTemplate)
+        Next
         folderTable.folderTemplateList = folderTemplateList.ToArray()
 
         Return ResultCode.Success
