@@ -356,9 +356,9 @@ Partial Public Class DPMConfig
             dgKeywordOptions.Rows(0).Cells(e.ColumnIndex).Value = False
         End If
 
-        'update rules according to current setup
+        'update rules according to current setup, then lock the rows of missing capabilities again
         If e.RowIndex < 2 Then
-            ApplyKeywordOptionRules()
+            TabControlMain_SelectedIndexChanged(TabControlMain, EventArgs.Empty)
         End If
     End Sub
 
@@ -383,12 +383,13 @@ Partial Public Class DPMConfig
             If Not gbKeywordOptions.Enabled Then
                 Return
             End If
-            ' The filter skips column 0, so only keyword checkbox cells are disabled, never
-            ' the descriptions.
+            ' Each filter takes the row of its capability (Barcode 0, Voice Command 1,
+            ' Mandatory 2) and skips column 0, so only that row's keyword checkbox cells are
+            ' disabled, never the descriptions.
             If Not dpmCapabilities.KeywordBarcodeScan Then
                 For Each checkCell As DataGridViewCheckBoxCell In From row As DataGridViewRow In dgKeywordOptions.Rows _
                                                                   From cell As DataGridViewCell In row.Cells _
-                                                                  Where cell.ColumnIndex > 0 _
+                                                                  Where row.Index = 0 AndAlso cell.ColumnIndex > 0 _
                                                                   Select cell
                     SetCellEnabled(checkCell, False)
                 Next
@@ -396,7 +397,7 @@ Partial Public Class DPMConfig
             If Not dpmCapabilities.KeywordVoiceCommand Then
                 For Each checkCell As DataGridViewCheckBoxCell In From row As DataGridViewRow In dgKeywordOptions.Rows _
                                                                   From cell As DataGridViewCell In row.Cells _
-                                                                  Where cell.ColumnIndex > 0 _
+                                                                  Where row.Index = 1 AndAlso cell.ColumnIndex > 0 _
                                                                   Select cell
                     SetCellEnabled(checkCell, False)
                 Next
@@ -407,7 +408,7 @@ Partial Public Class DPMConfig
             If Not dpmCapabilities.KeywordMandatory Then
                 For Each checkCell As DataGridViewCheckBoxCell In From row As DataGridViewRow In dgKeywordOptions.Rows _
                                                                   From cell As DataGridViewCell In row.Cells _
-                                                                  Where cell.ColumnIndex > 0 _
+                                                                  Where row.Index = 2 AndAlso cell.ColumnIndex > 0 _
                                                                   Select cell
                     SetCellEnabled(checkCell, False)
                 Next

@@ -169,6 +169,15 @@ Public Class DPMConfigTests
                       End Sub)
             Assert.Equal({"True", "False"}, {rec.Setting("DeviceSettings.KeywordBarcodeScan.0"), rec.Setting("DeviceSettings.KeywordVoiceCommand.0")})
         End Using
+        ' Only the row of the capability the recorder lacks is locked, also after a tick elsewhere.
+        Using rec As New Recorder("DeviceCapacilities.KeywordVoiceCommand=False")
+            Configure(Sub(cfg)
+                          Find(Of TabControl)(cfg, "TabControlMain").SelectedTab = Find(Of TabPage)(cfg, "tpKeywordOptions")
+                          Assert.Equal({False, True, False}, Enumerable.Range(0, 3).Select(Function(r) Cell(cfg, "dgKeywordOptions", r, 1).ReadOnly))
+                          Cell(cfg, "dgKeywordOptions", 0, 1).Value = True
+                          Assert.Equal({False, True, False}, Enumerable.Range(0, 3).Select(Function(r) Cell(cfg, "dgKeywordOptions", r, 1).ReadOnly))
+                      End Sub)
+        End Using
     End Sub
 
     <Fact>
