@@ -409,20 +409,27 @@ namespace Velvavan.FusionVoice.Audio
 			{
 				throw new ApplicationException("File must have been read before rewriting data");
 			}
-			// The XML is removed first so the data chunk ends the file. The file can then grow or
-			// shrink at its end.
+			// The XML that ends the file is removed first. Any other chunks after the data
+			// chunk, such as a list chunk, are kept and written back after the new data, with a
+			// pad byte after odd data so that they start on an even offset.
 			RemoveXMLChunks();
 
 			long origLen = new FileInfo( _fileName ).Length;
+			BinaryReader br = AquireBinaryReader();
+			br.BaseStream.Seek(_dataOffset + _dataLength, SeekOrigin.Begin);
+			byte[] trailingChunks = ReadChunkBytes(br, (uint)Math.Max(0, origLen - _dataOffset - _dataLength));
+			br.Close();
 			BinaryWriter bw = AquireBinaryWriter();
 			bw.Seek((int)_dataOffset, SeekOrigin.Begin);
 			bw.Write(newData);
+			if( newData.Length % 2 == 1 && trailingChunks.Length > 0 )
+				bw.Write((byte)0);
+			bw.Write(trailingChunks);
 			if( newData.Length < _dataLength )
 			{
 				// For example, with a 1000-byte file and data shrinking from 600 to 400 bytes, the
-				// file is cut to 800. The old length already includes any pad added by
-				// RemoveXMLChunks.
-				bw.BaseStream.SetLength(origLen - (_dataLength - newData.Length ));
+				// file is cut to 800, where the chunks written back end.
+				bw.BaseStream.SetLength(bw.BaseStream.Position);
 			}
 
 			bw.BaseStream.Seek(_dataOffset-4, SeekOrigin.Begin);

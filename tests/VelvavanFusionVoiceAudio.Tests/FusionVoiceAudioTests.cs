@@ -145,6 +145,14 @@ namespace Velvavan.FusionVoice.Audio.Tests
             Assert.Equal(newData, again.GetDataChunk().Take(401));
             Assert.Equal("<d>1</d>", again.DXML);
             Assert.Equal(0u, again.XmlStart % 2);
+
+            path = Riff("l.wav", "fmt ", Fmt(), "data", Audio(600), "LIST", "INFOlist", "DXML", "<d>1</d>");
+            Read(path).RewriteData(newData);
+            var file = new WAVFile(path);
+            Assert.Equal(new[] { "fmt ", "data", "LIST", "DXML" }, file.GetChunkNames());
+            Assert.Equal(newData, file.ReadChunk("data").Data.Take(401));
+            Assert.Equal("INFOlist", Encoding.ASCII.GetString(file.ReadChunk("LIST").Data));
+            Assert.Equal("<d>1</d>", Read(path).DXML);
         }
 
         [Fact]
