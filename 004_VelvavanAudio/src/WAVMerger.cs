@@ -252,6 +252,9 @@ namespace Velvavan.Audio
                 // the sizes are unchanged.
                 if (wavTarget.DataLength < wavOverlay.DataLength + overlayOffset)
                 {
+                    // Any chunks after the data, partly overwritten now, are dropped as in
+                    // MergeAudioFiles, so the file ends with the data.
+                    targetStream.SetLength(targetStream.Position);
                     targetStream.Seek(4, SeekOrigin.Begin);
                     targetStream.Write(BitConverter.GetBytes((int)(targetStream.Length - 8)), 0, 4);		// fix RIFF chunk size
 

@@ -117,6 +117,10 @@ namespace Velvavan.Audio.Tests
             var path = Wav("t.wav", target);
             WAVMerger.OverlayAudioFiles(path, Wav("o.wav", overlay), 500, false);
             Assert.Equal(target.Take(500).Concat(overlay), Data(path));
+            path = Wav("l.wav", target, after: Audio(300, 9));
+            WAVMerger.OverlayAudioFiles(path, Wav("o.wav", overlay), 500, false);
+            Assert.Equal(target.Take(500).Concat(overlay), Data(path));
+            Assert.Equal(44 + 700, new FileInfo(path).Length);
         }
 
         [Fact]
